@@ -21,9 +21,10 @@ Public Module Ui
     ''' <summary>Runs a program's start with its windows answered, checks its main window once shown, then closes it.</summary>
     Public Sub RunProgram(main As Type, check As Action(Of Form), ParamArray answers() As DialogResult)
         Dim failure As Exception = Nothing
+        Dim before = Application.OpenForms.Cast(Of Form).ToList()
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   Dim shown = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Assembly Is main.Assembly AndAlso f.Visible)
+                                   Dim shown = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Assembly Is main.Assembly AndAlso f.Visible AndAlso Not before.Contains(f))
                                    If shown Is Nothing OrElse Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal) Then Return
                                    timer.Stop()
                                    Try
