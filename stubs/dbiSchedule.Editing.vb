@@ -39,6 +39,7 @@ Namespace Dbi.WinControl.Schedule
         Private _dragRow As dbiNodeItem
         Private _dragBar As dbiTimeBarItem
         Private _dragSchedule As KeyValuePair(Of dbiScheduleObject, Integer)
+        Private _dragNow As Point
         Private _undo As Action
         Private _tip As ToolTip
         Private _tipBar As dbiTimeBarItem
@@ -194,6 +195,7 @@ Namespace Dbi.WinControl.Schedule
 
         Private Sub BeginDrag(p As Point, row As dbiNodeItem, bar As dbiTimeBarItem, s As KeyValuePair(Of dbiScheduleObject, Integer))
             _dragStart = p
+            _dragNow = p
             _dragRow = row
             _dragBar = bar
             _dragSchedule = s
@@ -202,7 +204,11 @@ Namespace Dbi.WinControl.Schedule
 
         Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
             MyBase.OnMouseMove(e)
-            If _drag <> DragKind.None Then Return
+            If _drag <> DragKind.None Then
+                _dragNow = e.Location
+                Invalidate()
+                Return
+            End If
             Dim row = ItemAt(e.X, e.Y)
             If e.X < ListWidth AndAlso row IsNot Nothing Then
                 RaiseEvent ListMouseOver(Me, New ListMouseOverEventArgs With {.NodeItem = row})
@@ -293,6 +299,23 @@ Namespace Dbi.WinControl.Schedule
                     RaiseEvent AfterTimeBarSized(Me, New AfterTimeBarSizedEventArgs With {.TimeBarItem = bar, .ScheduleItem = row})
             End Select
             Invalidate()
+        End Sub
+
+        ''' <summary>Outlines where the bar being drawn, moved or sized would go.</summary>
+        Private Sub PaintDragOutline(g As Graphics)
+            If _drag = DragKind.None Then Return
+            Dim i = VisibleRows().IndexOf(_dragRow)
+            Dim r As New Rectangle(Math.Min(_dragStart.X, _dragNow.X), RowTop(i) + 4, Math.Abs(_dragNow.X - _dragStart.X), RowHeight - 8)
+            If _dragBar IsNot Nothing Then
+                r = BarRect(_dragSchedule.Key, _dragSchedule.Value, RowTop(i), _dragBar)
+                Dim dx = _dragNow.X - _dragStart.X
+                If _drag = DragKind.Move Then r.Offset(dx, If(AllowVertMoves, _dragNow.Y - _dragStart.Y, 0))
+                If _drag = DragKind.SizeEnd Then r.Width = Math.Max(1, r.Width + dx)
+                If _drag = DragKind.SizeStart Then r = Rectangle.FromLTRB(Math.Min(r.Right - 1, r.X + dx), r.Y, r.Right, r.Bottom)
+            End If
+            Using pen As New Pen(Color.Black) With {.DashStyle = Drawing2D.DashStyle.Dash}
+                g.DrawRectangle(pen, r)
+            End Using
         End Sub
 
         ' ---- keys and drops ----

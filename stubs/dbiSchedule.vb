@@ -548,6 +548,7 @@ Namespace Dbi.WinControl.Schedule
                 g.DrawLine(pen, ListWidth - 1, RulerTop, ListWidth - 1, RowsBottom)
             End Using
             PaintScrollAreas(g)
+            PaintDragOutline(g)
         End Sub
 
         Private Shared Function FirstStart(scheds As List(Of KeyValuePair(Of dbiScheduleObject, Integer))) As Date
