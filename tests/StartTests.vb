@@ -52,6 +52,7 @@ Public Class StartTests
                 Assert.That(dialog.RadioButtonIconWarning.Checked, [Is].True)
                 Assert.That(dialog.ComboBoxImageAlignment.Text, [Is].EqualTo(note.ImageAlignment.ToString()))
                 Assert.That(dialog.NotesImageList.Images.Count, [Is].EqualTo(5))
+                Assert.That(dialog.RadioButtonIconDefault.Image, [Is].Not.Null)
             End Sub)
     End Sub
 

@@ -32,7 +32,7 @@ Public Module Ui
                                    Catch ex As Exception
                                        failure = ex
                                    End Try
-                                   shown.Close()
+                                   If Not shown.IsDisposed Then shown.Close()
                                End Sub
         timer.Start()
         Answering(Sub() main.GetMethod("Main", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, Nothing), answers)
