@@ -179,7 +179,7 @@ Namespace Dbi.WinControl.Schedule
                 RaiseEvent TimeBarClick(Me, New TimeBarClickEventArgs With {.Button = e.Button, .TimeBarItem = bar, .ScheduleItem = row})
                 If e.Button = MouseButtons.Left AndAlso CanEdit(row) AndAlso Not bar.ReadOnly Then
                     Dim r = BarRect(s.Value.Key, s.Value.Value, RowTop(VisibleRows().IndexOf(row)), bar)
-                    _drag = If(e.X >= r.Right - 4, DragKind.SizeEnd, If(e.X <= r.X + 4 AndAlso r.Width > 12, DragKind.SizeStart, DragKind.Move))
+                    _drag = If(r.Width < 12, DragKind.Move, If(e.X >= r.Right - 4, DragKind.SizeEnd, If(e.X <= r.X + 4, DragKind.SizeStart, DragKind.Move)))
                     BeginDrag(e.Location, row, bar, s.Value)
                 End If
             Else

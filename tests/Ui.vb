@@ -19,7 +19,7 @@ Public Module Ui
     End Function
 
     ''' <summary>Runs a program's start with its windows answered, checks its main window once shown, then closes it.</summary>
-    Public Sub RunProgram(main As Type, check As Action(Of Form), ParamArray answers() As DialogResult)
+    Public Function RunProgram(main As Type, check As Action(Of Form), ParamArray answers() As DialogResult) As List(Of String)
         Dim failure As Exception = Nothing
         Dim before = Application.OpenForms.Cast(Of Form).ToList()
         Dim timer As New Timer With {.Interval = 100}
@@ -28,6 +28,7 @@ Public Module Ui
                                    If shown Is Nothing OrElse Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal) Then Return
                                    timer.Stop()
                                    Try
+                                       shown.Refresh()
                                        check(shown)
                                    Catch ex As Exception
                                        failure = ex
@@ -35,10 +36,11 @@ Public Module Ui
                                    If Not shown.IsDisposed Then shown.Close()
                                End Sub
         timer.Start()
-        Answering(Sub() main.GetMethod("Main", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, Nothing), answers)
+        Dim said = Answering(Sub() main.GetMethod("Main", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Nothing, Nothing), answers)
         timer.Dispose()
         If failure IsNot Nothing Then Throw failure
-    End Sub
+        Return said
+    End Function
 
     ''' <summary>
     ''' Runs the action while answering each modal window that opens, in turn, with the given

@@ -403,7 +403,7 @@ Public Class Form1
                         End If
                     End If
                 Next
-                If LastTimeBar IsNot Nothing Then
+                If LastTimeBar IsNot Nothing AndAlso LastTimeBar IsNot TB Then
                     Dim L As New dbiLinkItem(LastTimeBar, TB)
                     DbicSchedule1.Links.Add(L)
                 End If
