@@ -46,6 +46,7 @@ Namespace Dbi.WinControl.Schedule
         Private _hoverRow As dbiNodeItem
         Private _editBox As TextBox
         Private _editItem As dbiNodeItem
+        Friend Toolbar As ContextMenuStrip
 
         Private Sub InitEditing()
             _tip = New ToolTip()
@@ -395,6 +396,7 @@ Namespace Dbi.WinControl.Schedule
         ''' <summary>A small popup at the point that sets EditMode.</summary>
         Public Sub DisplayToolbar(x As Integer, y As Integer)
             Dim menu As New ContextMenuStrip()
+            Toolbar = menu
             For Each mode As enumEditMode In [Enum].GetValues(GetType(enumEditMode))
                 Dim item = New ToolStripMenuItem("Edit mode: " & mode.ToString()) With {.Checked = mode = EditMode}
                 AddHandler item.Click, Sub() EditMode = mode

@@ -100,7 +100,7 @@ Public Class GanttTests
 
     Private Function DrawBar(task As dbiNodeItem, fromDay As Integer, toDay As Integer) As dbiTimeBarItem
         Drag(chart, X(monday.AddDays(fromDay)), Y(task), X(monday.AddDays(toDay)), Y(task))
-        Return task.TimeBars.Last()
+        Return task.TimeBars.LastOrDefault()
     End Function
 
     <Test>
@@ -221,5 +221,246 @@ Public Class GanttTests
         Assert.That(projectBar.BackColor = Color.Blue AndAlso projectBar.ReadOnly)
         Dim days = DirectCast(projectBar.Tag, Form1.ResourceSummary).AllResources.Single()
         Assert.That(days.ResourceName & days.ResourceDays, [Is].EqualTo("Unassigned3"), "Fri and Mon of the first bar, Wed of the second")
+    End Sub
+
+    Private Function Summary(row As dbiNodeItem) As String
+        Dim rs = DirectCast(row.TimeBars.Single().Tag, Form1.ResourceSummary)
+        Return String.Join(", ", rs.AllResources.Select(Function(r) r.ResourceName & " " & r.ResourceDays))
+    End Function
+
+    Private Shared Function Days(bar As dbiTimeBarItem) As String
+        Return bar.Start.ToString("dd") & "-" & bar.End.ToString("dd")
+    End Function
+
+    <Test>
+    Public Sub MovingATaskBarMovesItsWholeLinkChainAndResumsThePhase()
+        Dim task = BuildTree("Sketch").Items(0).Items(0)
+        Dim bar = DrawBar(task, 1, 3)
+        Drop("Milestone", task, monday.AddDays(4))
+        Drop("Milestone", task, monday.AddDays(6))
+        Drag(chart, X(monday.AddDays(2)), Y(task), X(monday.AddDays(4)), Y(task))
+        Assert.That(task.TimeBars.Select(Function(b) Days(b)), [Is].EqualTo({"06-08", "09-09", "11-11"}))
+        Assert.That(Days(task.Parent.TimeBars.Single()), [Is].EqualTo("06-08"))
+        Assert.That(Days(chart.Items(0).TimeBars.Single()), [Is].EqualTo("06-08"))
+    End Sub
+
+    <Test>
+    Public Sub SizingABarsEndMovesTheChainByTheChange()
+        Dim task = BuildTree("Sketch").Items(0).Items(0)
+        DrawBar(task, 1, 3)
+        Drop("Milestone", task, monday.AddDays(4))
+        Drag(chart, X(monday.AddDays(3)) - 1, Y(task), X(monday.AddDays(5)), Y(task))
+        Assert.That(task.TimeBars.Select(Function(b) Days(b)), [Is].EqualTo({"04-08", "09-09"}))
+        Drag(chart, X(monday.AddDays(1)) + 1, Y(task), X(monday.AddDays(2)), Y(task))
+        Assert.That(task.TimeBars.Select(Function(b) Days(b)), [Is].EqualTo({"05-08", "09-09"}), "moving the start alone moves nothing else")
+    End Sub
+
+    <Test>
+    Public Sub DeletingABarRebuildsThePhaseSummary()
+        Dim phase = BuildTree("Sketch", "Review").Items(0)
+        DrawBar(phase.Items(0), 1, 3)
+        DrawBar(phase.Items(1), 7, 9)
+        Assert.That(Days(phase.TimeBars.Single()), [Is].EqualTo("04-12"))
+        Mouse(chart, "MouseDown", X(monday.AddDays(8)), Y(phase.Items(1)))
+        Mouse(chart, "MouseUp", X(monday.AddDays(8)), Y(phase.Items(1)))
+        Press(chart, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+        Assert.That(phase.Items(1).TimeBars, [Is].Empty)
+        Assert.That(Days(phase.TimeBars.Single()), [Is].EqualTo("04-06"))
+        Assert.That(form.StateOfForm, [Is].EqualTo(Form1.FormState.ChartNotSaved))
+    End Sub
+
+    Private Sub AddResource(name As String)
+        form.ButtonAddResource.PerformClick()
+        form.TextBoxResourceName.Text = name
+        form.ButtonSaveResource.PerformClick()
+    End Sub
+
+    <Test>
+    Public Sub RightClickMenuAssignsAResourceOrAPercent()
+        Dim phase = BuildTree("Sketch").Items(0)
+        Dim bar = DrawBar(phase.Items(0), 1, 3)
+        form.ButtonResources.PerformClick()
+        AddResource("Ann")
+        form.ButtonCloseResources.PerformClick()
+        Mouse(chart, "MouseDown", X(monday.AddDays(2)), Y(phase.Items(0)), MouseButtons.Right)
+        Mouse(chart, "MouseUp", X(monday.AddDays(2)), Y(phase.Items(0)), MouseButtons.Right)
+        Assert.That(form.ContextMenuStripToolbars.Visible)
+        form.ResourcesToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Ann").PerformClick()
+        form.CompleteToolStripMenuItemStatus50.PerformClick()
+        form.ContextMenuStripToolbars.Close()
+        Assert.That({bar.Cargo, bar.PercentValue}, [Is].EqualTo(New Object() {"Ann", 50}))
+        Assert.That(bar.Text, [Does].EndWith(vbCrLf & "Ann"))
+        Assert.That(Summary(phase), [Is].EqualTo("Ann 2"))
+        Assert.That(Summary(phase.Parent), [Is].EqualTo("Ann 2"))
+    End Sub
+
+    <Test>
+    Public Sub HoverTextsListResourcesDatesAndMilestones()
+        Dim phase = BuildTree("Sketch").Items(0)
+        DrawBar(phase.Items(0), 1, 3)
+        DrawBar(phase.Items(0), 4, 5)
+        Drop("Milestone", phase.Items(0), monday.AddDays(8))
+        Dim tips As New List(Of String)
+        AddHandler chart.BeforeToolTips, Sub(sender, e) tips.Add(e.Text)
+        For Each point In {(phase, 2), (phase.Items(0), 2), (phase.Items(0), 4), (phase.Items(0), 8)}
+            Mouse(chart, "MouseMove", X(monday.AddDays(point.Item2)) + 1, Y(point.Item1), MouseButtons.None)
+        Next
+        Dim day = Function(n As Integer) monday.AddDays(n).ToShortDateString()
+        Assert.That(tips, [Is].EqualTo({"Unassigned ... 3 Days" & vbCrLf,
+                                        day(1) & " to " & day(3) & vbCrLf & "Assigned To: Unassigned" & vbCrLf & "0% complete",
+                                        day(4) & vbCrLf & "Assigned To: Unassigned" & vbCrLf & "0% complete",
+                                        "Milestone ... " & day(8)}))
+        Assert.That(chart.EditMode, [Is].EqualTo(enumEditMode.None), "hovering the phase row")
+    End Sub
+
+    <Test>
+    Public Sub ListMenuRenamesAndDeletesRows()
+        Dim project = BuildTree("Sketch", "Review")
+        Dim phase = project.Items(0)
+        DrawBar(phase.Items(0), 1, 3)
+        DrawBar(phase.Items(1), 7, 9)
+        Mouse(chart, "MouseDown", 20, Y(phase.Items(0)), MouseButtons.Right)
+        form.EditListItem.PerformClick()
+        Rename("Drafts")
+        Assert.That(phase.Items(0).Text, [Is].EqualTo("Drafts"))
+        Mouse(chart, "MouseDown", 20, Y(phase.Items(1)), MouseButtons.Right)
+        form.DeleteListItem.PerformClick()
+        Assert.That(phase.Items.Select(Function(t) t.Text), [Is].EqualTo({"Drafts"}))
+        Assert.That(Days(phase.TimeBars.Single()), [Is].EqualTo("04-06"))
+        Mouse(chart, "MouseDown", 20, Y(project), MouseButtons.Right)
+        form.DeleteListItem.PerformClick()
+        Assert.That(chart.Items, [Is].Empty)
+    End Sub
+
+    <Test>
+    Public Sub RightClickOnAnEmptyTaskRowShowsTheToolbarThatSetsTheEditMode()
+        Dim phase = BuildTree("Sketch").Items(0)
+        Mouse(chart, "MouseMove", X(monday.AddDays(2)), Y(phase), MouseButtons.None)
+        Assert.That(chart.EditMode, [Is].EqualTo(enumEditMode.None))
+        Assert.That(DrawBar(phase.Items(0), 1, 3), [Is].Null, "no drawing in EditMode None")
+        Mouse(chart, "MouseDown", X(monday.AddDays(2)), Y(phase), MouseButtons.Right)
+        Assert.That(chart.Toolbar, [Is].Null, "not on a phase row")
+        Mouse(chart, "MouseDown", X(monday.AddDays(2)), Y(phase.Items(0)), MouseButtons.Right)
+        chart.Toolbar.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text.EndsWith("Normal")).PerformClick()
+        Assert.That(chart.EditMode, [Is].EqualTo(enumEditMode.Normal))
+        Assert.That(DrawBar(phase.Items(0), 1, 3), [Is].Not.Null)
+    End Sub
+
+    <Test>
+    Public Sub PropertyGridButtonShowsAndHidesAGridOnTheChart()
+        Dim width = chart.Width
+        form.ButtonHideShowPI.PerformClick()
+        Dim grid = form.PanelInfo.Controls.OfType(Of PropertyGrid)().Single()
+        Assert.That(form.PanelInfo.Visible AndAlso grid.SelectedObject Is chart)
+        Assert.That(chart.Width, [Is].EqualTo(width - form.PanelInfo.Width))
+        form.ButtonHideShowPI.PerformClick()
+        Assert.That(form.PanelInfo.Visible, [Is].False)
+        Assert.That(chart.Width, [Is].EqualTo(width))
+    End Sub
+
+    <Test>
+    Public Sub ResourcesPanelChecksNamesAndDeletingOneUnassignsItsBars()
+        Dim phase = BuildTree("Sketch").Items(0)
+        Dim bar = DrawBar(phase.Items(0), 1, 3)
+        form.StateOfForm = Form1.FormState.ChartSaved
+        form.ButtonResources.PerformClick()
+        AddResource("Bob")
+        AddResource("Ann")
+        Assert.That(form.ListBoxResources.Items.Cast(Of String)(), [Is].EqualTo({"Ann", "Bob", "Unassigned"}))
+        For Each refused In {"ann", "UNASSIGNED"}
+            Assert.That(Answering(Sub() AddResource(refused), DialogResult.OK).Single(), [Does].Contain("Resource already in list."))
+        Next
+        AddResource("A")
+        Assert.That(form.ButtonSaveResource.Enabled AndAlso form.ListBoxResources.Items.Count = 3, "one letter is not taken")
+        form.ButtonCancelAddResource.PerformClick()
+        Assert.That(form.ButtonAddResource.Enabled AndAlso Not form.TextBoxResourceName.Enabled)
+        bar.Cargo = "Bob"
+        form.ListBoxResources.SelectedItem = "Bob"
+        Answering(Sub() form.ButtonDeleteResource.PerformClick(), DialogResult.Yes)
+        Assert.That(form.ListBoxResources.Items.Cast(Of String)(), [Is].EqualTo({"Ann", "Unassigned"}))
+        Assert.That(bar.Cargo, [Is].EqualTo("Unassigned"))
+        Assert.That(Summary(phase), [Is].EqualTo("Unassigned 2"))
+        form.ButtonCloseResources.PerformClick()
+        Assert.That(form.StateOfForm, [Is].EqualTo(Form1.FormState.ChartNotSaved))
+    End Sub
+
+    ''' <summary>Waits, with the form's timers running, until the condition holds.</summary>
+    Private Shared Sub WaitFor(condition As Func(Of Boolean))
+        Dim until = Date.Now.AddSeconds(5)
+        While Not condition() AndAlso Date.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    <Test>
+    Public Sub SavedChartLoadsBackAsItWas()
+        Dim project = BuildTree("Sketch", "Review")
+        Dim phase = project.Items(0)
+        Dim bar = DrawBar(phase.Items(0), 1, 3)
+        DrawBar(phase.Items(1), 7, 9)
+        Drop("Milestone", phase.Items(0), monday.AddDays(4))
+        form.ButtonResources.PerformClick()
+        AddResource("Ann")
+        form.ButtonCloseResources.PerformClick()
+        bar.PercentValue = 30
+        Dim chartFile = IO.Path.Combine(form.ChartsDirectory.Replace("\", "/"), "Plan.xml")
+        IO.File.Delete(chartFile)
+        Dim said = Answering(Sub() form.ButtonSaveChart.PerformClick(), DialogResult.OK, DialogResult.OK)
+        Assert.That(said.Last(), [Does].Contain("Chart saved successfully."))
+        Assert.That(IO.File.Exists(chartFile) AndAlso IO.File.Exists(chartFile.Replace(".xml", "_Resources.GCR")))
+        Assert.That(form.StateOfForm, [Is].EqualTo(Form1.FormState.ChartSaved))
+
+        Answering(Sub() form.ButtonClearChart.PerformClick(), DialogResult.Yes, DialogResult.Yes)
+        Assert.That(chart.Items, [Is].Empty)
+        Assert.That(Parameters().LabelTitle.Text, [Is].EqualTo("New Gantt Chart"))
+        form.OpenFileDialogLoadChart.FileName = chartFile
+        Answering(Sub() form.ButtonLoadChart.PerformClick(), DialogResult.OK)
+        WaitFor(Function() form.ListBoxResources.Items.Count = 2)
+        Assert.That(form.ListBoxResources.Items.Cast(Of String)(), [Is].EqualTo({"Ann", "Unassigned"}))
+        Assert.That(chart.TitleText, [Is].EqualTo("Plan"))
+        Assert.That(form.WorkWeekends, [Is].False)
+        Assert.That({chart.Schedules.Single().Start, chart.Schedules.Single().End}, [Is].EqualTo({monday, monday.AddDays(28)}))
+        Assert.That(chart.VisibleRows().Select(Function(r) r.Level & r.Text), [Is].EqualTo({"1Apollo", "2Design", "3Sketch", "3Review"}))
+        Dim loaded = chart.Items(0).Items(0).Items(0).TimeBars
+        Assert.That(loaded.Select(Function(b) Days(b) & " " & b.PercentValue & " " & CStr(b.Cargo)), [Is].EqualTo({"04-06 30 Unassigned", "07-07 0 "}))
+        Assert.That(chart.IsMilestone(loaded(1)) AndAlso chart.Links.LinksTo(loaded(0), 0) Is loaded(1))
+        Assert.That(Summary(chart.Items(0).Items(0)), [Is].EqualTo("Unassigned 4"))
+        Assert.That(form.StateOfForm, [Is].EqualTo(Form1.FormState.ChartSaved))
+    End Sub
+
+    <Test>
+    Public Sub PrintShowsAPreviewHeadedByTheTitle()
+        BuildTree("Sketch")
+        Dim said = Answering(Sub() form.ButtonPrintChart.PerformClick(), DialogResult.Cancel)
+        Assert.That(said.Count, [Is].EqualTo(1), String.Join(" / ", said))
+        Assert.That(chart.PrintTitle, [Is].EqualTo("Plan"))
+        Assert.That(chart.PrintSubTitle, [Does].StartWith("Printed: " & Date.Today.ToShortDateString()))
+    End Sub
+
+    <Test>
+    Public Sub NotesButtonOpensTheInstructions()
+        Dim text As String = Nothing
+        Dim timer As New Timer With {.Interval = 30}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.OfType(Of AppInstructions)().FirstOrDefault()
+                                   If dialog IsNot Nothing AndAlso text Is Nothing Then text = dialog.UcAppInstructions1.RichTextBoxNotes.Text
+                               End Sub
+        timer.Start()
+        Dim said = Answering(Sub() form.ButtonNotes.PerformClick(), DialogResult.OK)
+        timer.Dispose()
+        Assert.That(said.Single(), [Does].Contain("Instructions"))
+        Assert.That(text, [Does].Contain("Gantt Chart Demo"))
+    End Sub
+
+    <Test>
+    Public Sub ClosingWithUnsavedChangesAsksFirst()
+        BuildTree("Sketch")
+        Assert.That(Answering(Sub() form.Close(), DialogResult.Cancel).Single(), [Does].Contain("Save current Gantt Chart?"))
+        Assert.That(form.IsDisposed, [Is].False)
+        Dim said = Answering(Sub() form.Close(), DialogResult.Yes, DialogResult.Cancel)
+        Assert.That(said.Count = 2 AndAlso Not form.IsDisposed, "Yes opens the save dialog, whose Cancel keeps the window")
+        Answering(Sub() form.Close(), DialogResult.No)
+        Assert.That(form.IsDisposed)
     End Sub
 End Class

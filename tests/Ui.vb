@@ -58,7 +58,11 @@ Public Module Ui
                                    Dim answer = If(queue.Count > 0, queue.Dequeue(), DialogResult.Cancel)
                                    Dim button = dialog.AcceptButton
                                    If answer = DialogResult.OK AndAlso button IsNot Nothing Then
-                                       button.PerformClick()
+                                       timer.Stop()
+                                       dialog.BeginInvoke(Sub()
+                                                              timer.Start()
+                                                              button.PerformClick()
+                                                          End Sub)
                                    Else
                                        dialog.DialogResult = answer
                                    End If
