@@ -96,8 +96,10 @@ Namespace Dbi.WinControl.Schedule
         Public Sub PrintPreview()
             Using doc As New PrintDocument(), dialog As New PrintPreviewDialog()
                 doc.DocumentName = PrintTitle
+                doc.DefaultPageSettings.Landscape = True
                 AddHandler doc.PrintPage, AddressOf PrintChartPage
                 dialog.Document = doc
+                dialog.Size = New Size(900, 700)
                 dialog.ShowDialog(FindForm())
             End Using
         End Sub

@@ -529,6 +529,8 @@ Namespace Dbi.WinControl.Schedule
             Next
             g.ResetClip()
 
+            PaintBackground(g, New Rectangle(0, RowsTop, ListWidth, RowsBottom - RowsTop), ListBackColor, Color.Empty, Dbi.enumFillType.Solid)
+            PaintBackground(g, New Rectangle(ListWidth, RowsTop, timeline.Width, RowsBottom - RowsTop), ScheduleBackColor, Color.Empty, Dbi.enumFillType.Solid)
             PaintRows(g, scheds, timeline)
 
             If FooterLine Then
@@ -700,7 +702,7 @@ Namespace Dbi.WinControl.Schedule
                 Else
                     Dim back = If(bar.BackColor.IsEmpty, TimeBarBackColor, bar.BackColor)
                     If bar.IsSelected AndAlso Not BarSelectBackColor.IsEmpty Then back = ControlPaint.Light(back)
-                    PaintBackground(g, r, back, Color.Empty, Dbi.enumFillType.Solid)
+                    PaintBackground(g, r, back, TimeBarBackColorTo, TimeBarFillType)
                     If bar.PercentValue > 0 Then
                         Using b As New SolidBrush(Color.FromArgb(150, PercentColor))
                             g.FillRectangle(b, r.X, r.Y + Math.Min(bar.PercentVOffset, r.Height - 2), CInt(r.Width * Math.Min(100, bar.PercentValue) / 100), Math.Max(2, Math.Min(bar.PercentHeight, r.Height - bar.PercentVOffset)))

@@ -433,7 +433,7 @@ Public Class GanttTests
     Public Sub PrintShowsAPreviewHeadedByTheTitle()
         BuildTree("Sketch")
         Dim said = Answering(Sub() form.ButtonPrintChart.PerformClick(), DialogResult.Cancel)
-        Assert.That(said.Count, [Is].EqualTo(1), String.Join(" / ", said))
+        Assert.That(said.Single(), [Does].StartWith("Print Preview").And.Not.Contain("printers"))
         Assert.That(chart.PrintTitle, [Is].EqualTo("Plan"))
         Assert.That(chart.PrintSubTitle, [Does].StartWith("Printed: " & Date.Today.ToShortDateString()))
     End Sub
