@@ -432,8 +432,33 @@ Public Class GanttTests
     <Test>
     Public Sub PrintShowsAPreviewHeadedByTheTitle()
         BuildTree("Sketch")
-        Dim said = Answering(Sub() form.ButtonPrintChart.PerformClick(), DialogResult.Cancel)
-        Assert.That(said.Single(), [Does].StartWith("Print Preview").And.Not.Contain("printers"))
+        Dim pages = 0
+        Dim failure As Exception = Nothing
+        Dim timer As New Timer With {.Interval = 30}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                                   If dialog Is Nothing Then Return
+                                   Dim preview = TryCast(dialog, PrintPreviewDialog)
+                                   If preview Is Nothing Then
+                                       failure = New Exception("unexpected window " & dialog.Text)
+                                       dialog.DialogResult = DialogResult.Cancel
+                                       Return
+                                   End If
+                                   timer.Stop()
+                                   AddHandler preview.Document.PrintPage, Sub(sender, e) pages += 1
+                                   Try
+                                       preview.PrintPreviewControl.InvalidatePreview()
+                                       Application.DoEvents()
+                                   Catch ex As Exception
+                                       failure = If(failure, ex)
+                                   End Try
+                                   preview.DialogResult = DialogResult.Cancel
+                               End Sub
+        timer.Start()
+        form.ButtonPrintChart.PerformClick()
+        timer.Dispose()
+        Assert.That(failure, [Is].Null)
+        Assert.That(pages, [Is].GreaterThan(0))
         Assert.That(chart.PrintTitle, [Is].EqualTo("Plan"))
         Assert.That(chart.PrintSubTitle, [Does].StartWith("Printed: " & Date.Today.ToShortDateString()))
     End Sub

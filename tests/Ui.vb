@@ -54,7 +54,7 @@ Public Module Ui
                                    Dim dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
                                    If dialog Is Nothing Then Return
                                    Dim text = dialog.GetType().GetField("msgbox_text", Members)
-                                   said.Add(dialog.Text & ": " & If(text Is Nothing, "", CStr(text.GetValue(dialog))))
+                                   said.Add(If(dialog.Text = "", dialog.GetType().Name, dialog.Text) & ": " & If(text Is Nothing, "", CStr(text.GetValue(dialog))))
                                    Dim answer = If(queue.Count > 0, queue.Dequeue(), DialogResult.Cancel)
                                    Dim button = dialog.AcceptButton
                                    If answer = DialogResult.OK AndAlso button IsNot Nothing Then
