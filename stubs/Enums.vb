@@ -38,7 +38,6 @@ Namespace Dbi.WinControl.Schedule
 
     Public Enum enumTipsType
         TimeBar
-        List
     End Enum
 
     Public Enum enumScrollBarType

@@ -6,13 +6,10 @@ Namespace Dbi.WinControl
         Inherits EventArgs
         Public Property NodeItem As dbiNodeItem
         Public Property Button As MouseButtons
-        Public Property X As Integer
-        Public Property Y As Integer
     End Class
 
     Public Class ListMouseOverEventArgs
         Inherits EventArgs
-        Public Property NodeItem As dbiNodeItem
     End Class
 End Namespace
 
@@ -130,7 +127,6 @@ Namespace Dbi.WinControl.Schedule
     Public Class UserDrawnBarEventArgs
         Inherits PaintAreaEventArgs
         Public Property TimeBarItem As dbiTimeBarItem
-        Public Property ScheduleItem As dbiNodeItem
         Public Property PaintBar As Boolean = True
         Public Property PaintText As Boolean = True
     End Class
@@ -138,7 +134,6 @@ Namespace Dbi.WinControl.Schedule
     Public Class UserDrawnBarAfterEventArgs
         Inherits PaintAreaEventArgs
         Public Property TimeBarItem As dbiTimeBarItem
-        Public Property ScheduleItem As dbiNodeItem
     End Class
 
     Public Class UserDrawnRulerEventArgs
@@ -155,7 +150,6 @@ Namespace Dbi.WinControl.Schedule
     Public Class ValuePointEventArgs
         Inherits PaintAreaEventArgs
         Public Property Value As Integer
-        Public Property DateTime As Date
         Public Property Text As String
         Public Property Font As Font
         Public Property ForeColor As Color
@@ -163,8 +157,6 @@ Namespace Dbi.WinControl.Schedule
 
     Public Class UserDrawnCustomAreaEventArgs
         Inherits PaintAreaEventArgs
-        Public Property CustomArea As CustomArea
-        Public Property ScheduleItem As dbiNodeItem
         Public Property PaintArea As Boolean = True
     End Class
 

@@ -23,9 +23,7 @@ Namespace Dbi.WinControl
     ''' </summary>
     Public Class dbiNodeItem
         Public Property Text As String = ""
-        Public Property Tag As Object
         Public Property BackColor As Color = Color.Empty
-        Public Property ForeColor As Color = Color.Empty
         Public Property Font As Font
         ''' <summary>0 forbids drawing bars on the row; a negative value sets no limit.</summary>
         Public Property MaxTimeBars As Integer = -1
@@ -119,12 +117,6 @@ Namespace Dbi.WinControl
             Next
             MyBase.ClearItems()
             If c IsNot Nothing Then c.Invalidate()
-        End Sub
-
-        Public Sub AddRange(nodes As IEnumerable(Of dbiNodeItem))
-            For Each node In nodes
-                Add(node)
-            Next
         End Sub
     End Class
 End Namespace

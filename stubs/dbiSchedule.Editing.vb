@@ -167,7 +167,7 @@ Namespace Dbi.WinControl.Schedule
             If e.X < ListWidth Then
                 SelectOnly(row, Nothing, Items)
                 Invalidate()
-                RaiseEvent NodeClick(Me, New NodeClickEventArgs With {.NodeItem = row, .Button = e.Button, .X = e.X, .Y = e.Y})
+                RaiseEvent NodeClick(Me, New NodeClickEventArgs With {.NodeItem = row, .Button = e.Button})
                 Return
             End If
             Dim s = ScheduleAt(e.X)
@@ -212,7 +212,7 @@ Namespace Dbi.WinControl.Schedule
             End If
             Dim row = ItemAt(e.X, e.Y)
             If e.X < ListWidth AndAlso row IsNot Nothing Then
-                RaiseEvent ListMouseOver(Me, New ListMouseOverEventArgs With {.NodeItem = row})
+                RaiseEvent ListMouseOver(Me, New ListMouseOverEventArgs())
             End If
             If row IsNot _hoverRow Then
                 _hoverRow = row

@@ -585,7 +585,7 @@ Namespace Dbi.WinControl.Schedule
                 Dim x = TimeToX(s, sx, t)
                 Dim r As New Rectangle(x, valueTop, Distance(s), RulerValueHeight)
                 Dim value = If(byDay, t.Hour, t.Day)
-                Dim ve As New ValuePointEventArgs With {.Graphics = g, .Rect = r, .Value = value, .DateTime = t, .Text = value.ToString(), .Font = If(RulerFont, Font), .ForeColor = If(s.RulerForeColor.IsEmpty, RulerForeColor, s.RulerForeColor)}
+                Dim ve As New ValuePointEventArgs With {.Graphics = g, .Rect = r, .Value = value, .Text = value.ToString(), .Font = If(RulerFont, Font), .ForeColor = If(s.RulerForeColor.IsEmpty, RulerForeColor, s.RulerForeColor)}
                 RaiseEvent ValuePoint(Me, ve)
                 DrawText(g, ve.Text, ve.Font, ve.ForeColor, r, ContentAlignment.MiddleCenter)
                 Using pen As New Pen(If(s.RulerLineColor.IsEmpty, RulerLineColor, s.RulerLineColor))
@@ -609,7 +609,7 @@ Namespace Dbi.WinControl.Schedule
                 g.SetClip(Rectangle.Intersect(rowsClip, New Rectangle(0, 0, ListWidth - 1, Height)))
                 Dim back = If(row.Selected, SelectedBackColor, If(row.Header, ItemHeaderBackColor, If(Not row.BackColor.IsEmpty, row.BackColor, If(AlternateColor AndAlso odd, AltColorOdd, ListBackColor))))
                 PaintBackground(g, New Rectangle(0, y, ListWidth, rowH), back, Color.Empty, Dbi.enumFillType.Solid)
-                Dim fore = If(row.Selected, SelectedForeColor, If(row.Header, ItemHeaderForeColor, If(row.ForeColor.IsEmpty, ListForeColor, row.ForeColor)))
+                Dim fore = If(row.Selected, SelectedForeColor, If(row.Header, ItemHeaderForeColor, ListForeColor))
                 DrawText(g, row.Text, If(row.Font, If(ListFont, Font)), fore, New Rectangle(4 + (row.Level - 1) * 16 - _listScrollX, y, ListWidth * 4, rowH), ContentAlignment.MiddleLeft)
                 g.SetClip(Rectangle.Intersect(rowsClip, timeline))
                 For Each p In scheds
@@ -654,7 +654,7 @@ Namespace Dbi.WinControl.Schedule
             For Each area In row.CustomAreas
                 If area.End > s.Start AndAlso area.Start < s.End Then
                     Dim x1 = TimeToX(s, sx, area.Start)
-                    Dim ce As New UserDrawnCustomAreaEventArgs With {.Graphics = g, .Rect = New Rectangle(x1, y, TimeToX(s, sx, area.End) - x1, rowH - 1), .CustomArea = area, .ScheduleItem = row}
+                    Dim ce As New UserDrawnCustomAreaEventArgs With {.Graphics = g, .Rect = New Rectangle(x1, y, TimeToX(s, sx, area.End) - x1, rowH - 1)}
                     RaiseEvent UserDrawnCustomArea(Me, ce)
                     If ce.PaintArea Then PaintBackground(g, ce.Rect, area.BackColor, Color.Empty, Dbi.enumFillType.Solid)
                 End If
@@ -690,7 +690,7 @@ Namespace Dbi.WinControl.Schedule
 
         ''' <summary>Raises UserDrawnBar, paints what it leaves on, then raises UserDrawnBarAfter.</summary>
         Private Sub PaintBar(g As Graphics, row As dbiNodeItem, bar As dbiTimeBarItem, r As Rectangle)
-            Dim be As New UserDrawnBarEventArgs With {.Graphics = g, .Rect = r, .TimeBarItem = bar, .ScheduleItem = row}
+            Dim be As New UserDrawnBarEventArgs With {.Graphics = g, .Rect = r, .TimeBarItem = bar}
             RaiseEvent UserDrawnBar(Me, be)
             Dim fore = If(bar.ForeColor.IsEmpty, TimeBarForeColor, bar.ForeColor)
             If be.PaintBar Then
@@ -729,7 +729,7 @@ Namespace Dbi.WinControl.Schedule
                 End If
                 DrawText(g, bar.Text, f, fore, textRect, align, TimeBarWordWrap)
             End If
-            RaiseEvent UserDrawnBarAfter(Me, New UserDrawnBarAfterEventArgs With {.Graphics = g, .Rect = r, .TimeBarItem = bar, .ScheduleItem = row})
+            RaiseEvent UserDrawnBarAfter(Me, New UserDrawnBarAfterEventArgs With {.Graphics = g, .Rect = r, .TimeBarItem = bar})
         End Sub
 
         Private Sub PaintScrollAreas(g As Graphics)
