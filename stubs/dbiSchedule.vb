@@ -509,18 +509,7 @@ Namespace Dbi.WinControl.Schedule
                 DrawText(g, TitleText, If(TitleFont, Font), TitleForeColor, r, TitleAlign)
             End If
 
-            If HeaderLine Then
-                Dim r As New Rectangle(0, HeaderTop, ListWidth, HeaderLineHeight)
-                PaintBackground(g, r, HeaderBackColor, Color.Empty, Dbi.enumFillType.Solid)
-                RaiseEvent UserDrawnHeader(Me, New UserDrawnHeaderEventArgs With {.Graphics = g, .Rect = r, .ListArea = True, .LineStart = FirstStart(scheds)})
-                g.SetClip(timeline)
-                For Each p In scheds
-                    r = New Rectangle(p.Value, HeaderTop, ScheduleWidth(p.Key), HeaderLineHeight)
-                    PaintBackground(g, r, HeaderBackColor, Color.Empty, Dbi.enumFillType.Solid)
-                    RaiseEvent UserDrawnHeader(Me, New UserDrawnHeaderEventArgs With {.Graphics = g, .Rect = r, .ListArea = False, .LineStart = p.Key.Start})
-                Next
-                g.ResetClip()
-            End If
+            If HeaderLine Then PaintLine(g, scheds, timeline, HeaderTop, HeaderLineHeight, False)
 
             PaintBackground(g, New Rectangle(0, RulerTop, ListWidth, RowsTop - RulerTop), If(CornerColor.IsEmpty, RulerBackColor, CornerColor), Color.Empty, Dbi.enumFillType.Solid)
             g.SetClip(timeline)
@@ -533,24 +522,34 @@ Namespace Dbi.WinControl.Schedule
             PaintBackground(g, New Rectangle(ListWidth, RowsTop, timeline.Width, RowsBottom - RowsTop), ScheduleBackColor, Color.Empty, Dbi.enumFillType.Solid)
             PaintRows(g, scheds, timeline)
 
-            If FooterLine Then
-                Dim r As New Rectangle(0, FooterTop, ListWidth, FooterLineHeight)
-                PaintBackground(g, r, HeaderBackColor, Color.Empty, Dbi.enumFillType.Solid)
-                RaiseEvent UserDrawnFooter(Me, New UserDrawnFooterEventArgs With {.Graphics = g, .Rect = r, .ListArea = True, .LineStart = FirstStart(scheds)})
-                g.SetClip(timeline)
-                For Each p In scheds
-                    r = New Rectangle(p.Value, FooterTop, ScheduleWidth(p.Key), FooterLineHeight)
-                    PaintBackground(g, r, HeaderBackColor, Color.Empty, Dbi.enumFillType.Solid)
-                    RaiseEvent UserDrawnFooter(Me, New UserDrawnFooterEventArgs With {.Graphics = g, .Rect = r, .ListArea = False, .LineStart = p.Key.Start})
-                Next
-                g.ResetClip()
-            End If
+            If FooterLine Then PaintLine(g, scheds, timeline, FooterTop, FooterLineHeight, True)
 
             Using pen As New Pen(SplitterBarColor)
                 g.DrawLine(pen, ListWidth - 1, RulerTop, ListWidth - 1, RowsBottom)
             End Using
             PaintScrollAreas(g)
             PaintDragOutline(g)
+        End Sub
+
+        ''' <summary>The header or footer line: its list part, then each schedule's part, with their paint events.</summary>
+        Private Sub PaintLine(g As Graphics, scheds As List(Of KeyValuePair(Of dbiScheduleObject, Integer)), timeline As Rectangle, top As Integer, height As Integer, footer As Boolean)
+            Dim parts = {New KeyValuePair(Of dbiScheduleObject, Integer)(Nothing, 0)}.Concat(scheds)
+            For Each p In parts
+                Dim r = If(p.Key Is Nothing, New Rectangle(0, top, ListWidth, height), New Rectangle(p.Value, top, ScheduleWidth(p.Key), height))
+                If p.Key IsNot Nothing Then g.SetClip(timeline)
+                PaintBackground(g, r, HeaderBackColor, Color.Empty, Dbi.enumFillType.Solid)
+                Dim e = If(footer, New UserDrawnFooterEventArgs(), New UserDrawnHeaderEventArgs())
+                e.Graphics = g
+                e.Rect = r
+                e.ListArea = p.Key Is Nothing
+                e.LineStart = If(p.Key Is Nothing, FirstStart(scheds), p.Key.Start)
+                If footer Then
+                    RaiseEvent UserDrawnFooter(Me, DirectCast(e, UserDrawnFooterEventArgs))
+                Else
+                    RaiseEvent UserDrawnHeader(Me, e)
+                End If
+            Next
+            g.ResetClip()
         End Sub
 
         Private Shared Function FirstStart(scheds As List(Of KeyValuePair(Of dbiScheduleObject, Integer))) As Date
