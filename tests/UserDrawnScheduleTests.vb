@@ -49,6 +49,11 @@ Public Class UserDrawnScheduleTests
         Return True
     End Function
 
+    ''' <summary>A cell's text as the form writes it: the hour in the culture's short time, and a count.</summary>
+    Private Shared Function Cell(hour As Integer, count As Integer) As String
+        Return Date.Today.AddHours(hour).ToShortTimeString() & " - " & count
+    End Function
+
     <Test>
     Public Sub HeaderLineShowsTheFormsHeaderUntilItsBoxIsCleared()
         Dim pic = Paint(schedule)
@@ -64,7 +69,7 @@ Public Class UserDrawnScheduleTests
     Public Sub FooterCountsTrucksInDockPerHour()
         Dim pic = Paint(schedule)
         Assert.That(CellsRead(pic, schedule.FooterTop, 24, Color.Navy, Part(Of Font)(form, "FONT_MEDIUM"),
-                              "07:00 - 1", "08:00 - 2", "09:00 - 2", "10:00 - 2", "11:00 - 1", "12:00 - 0"))
+                              Cell(7, 1), Cell(8, 2), Cell(9, 2), Cell(10, 2), Cell(11, 1), Cell(12, 0)))
         Dim rowsBottom = schedule.RowsBottom
         Box("chkUserDrawnFooter").Checked = False
         Paint(schedule)
@@ -75,10 +80,10 @@ Public Class UserDrawnScheduleTests
     Public Sub BuildingRowsCountTheirOwnDocksWhileTheirBoxIsChecked()
         Dim font = Part(Of Font)(form, "FONT_SMALL")
         Dim pic = Paint(schedule)
-        Assert.That(CellsRead(pic, schedule.RowTop(0), schedule.RowHeight, Color.Blue, font, "07:00 - 1", "08:00 - 2", "09:00 - 1", "10:00 - 1", "11:00 - 0"))
-        Assert.That(CellsRead(pic, schedule.RowTop(5), schedule.RowHeight, Color.Blue, font, "07:00 - 0", "08:00 - 0", "09:00 - 1", "10:00 - 1", "11:00 - 1"))
+        Assert.That(CellsRead(pic, schedule.RowTop(0), schedule.RowHeight, Color.Blue, font, Cell(7, 1), Cell(8, 2), Cell(9, 1), Cell(10, 1), Cell(11, 0)))
+        Assert.That(CellsRead(pic, schedule.RowTop(5), schedule.RowHeight, Color.Blue, font, Cell(7, 0), Cell(8, 0), Cell(9, 1), Cell(10, 1), Cell(11, 1)))
         Box("chkUserDrawnLines").Checked = False
-        Assert.That(CellsRead(Paint(schedule), schedule.RowTop(0), schedule.RowHeight, Color.Blue, font, "07:00 - 1"), [Is].False)
+        Assert.That(CellsRead(Paint(schedule), schedule.RowTop(0), schedule.RowHeight, Color.Blue, font, Cell(7, 1)), [Is].False)
     End Sub
 
     <Test>
