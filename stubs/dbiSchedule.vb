@@ -717,7 +717,7 @@ Namespace Dbi.WinControl.Schedule
                 Dim f = If(TimeBarFont, Font)
                 Dim textRect = r
                 Dim align = ContentAlignment.MiddleLeft
-                If bar.TextAlign = dbiTimeBarItem.enumTextAlign.Center Then align = ContentAlignment.MiddleCenter
+                If bar.TextAlign = dbiTimeBarItem.enumTextAlign.Center AndAlso g.MeasureString(bar.Text, f).Width <= r.Width Then align = ContentAlignment.MiddleCenter
                 If bar.TextAlign = dbiTimeBarItem.enumTextAlign.Right Then
                     If g.MeasureString(bar.Text, f).Width > r.Width Then
                         textRect = New Rectangle(r.Right + 2, r.Y, 400, r.Height)
