@@ -41,16 +41,12 @@ Namespace Dbi.WinControl.Schedule
         Private _dragSchedule As KeyValuePair(Of dbiScheduleObject, Integer)
         Private _dragNow As Point
         Private _undo As Action
-        Private _tip As ToolTip
+        Private ReadOnly _tip As New ToolTip()
         Private _tipBar As dbiTimeBarItem
         Private _hoverRow As dbiNodeItem
         Private _editBox As TextBox
         Private _editItem As dbiNodeItem
         Friend Toolbar As ContextMenuStrip
-
-        Private Sub InitEditing()
-            _tip = New ToolTip()
-        End Sub
 
         ' ---- look-ups ----
 

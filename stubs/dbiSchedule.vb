@@ -73,7 +73,6 @@ Namespace Dbi.WinControl.Schedule
             AddHandler _hScroll.ValueChanged, Sub() SetAndRedraw(_scrollX, _hScroll.Value)
             AddHandler _vScroll.ValueChanged, Sub() SetAndRedraw(_scrollRow, _vScroll.Value)
             AddHandler _listScroll.ValueChanged, Sub() SetAndRedraw(_listScrollX, _listScroll.Value)
-            InitEditing()
         End Sub
 
         Private Sub SetAndRedraw(Of T)(ByRef field As T, value As T)
@@ -423,7 +422,7 @@ Namespace Dbi.WinControl.Schedule
             Dim rowCount = VisibleRows().Count
             Dim viewWidth = Math.Max(1, TimelineRight - ListWidth)
             _hScroll.Maximum = Math.Max(0, TotalScheduleWidth() - viewWidth) + viewWidth \ 2 - 1
-            _hScroll.LargeChange = viewWidth \ 2
+            _hScroll.LargeChange = Math.Max(1, viewWidth \ 2)
             _hScroll.SmallChange = Math.Max(1, TimeDistance)
             _vScroll.Maximum = Math.Max(0, rowCount - rowsShown) + rowsShown - 1
             _vScroll.LargeChange = rowsShown
