@@ -18,7 +18,10 @@ Public Module Ui
         Return CType(owner.GetType().GetField(name, Members).GetValue(owner), T)
     End Function
 
-    ''' <summary>Runs a program's start with its windows answered, checks its main window once shown, then closes it.</summary>
+    ''' <summary>
+    ''' Runs a program's start with its windows answered; once its main window is shown, paints its
+    ''' schedules (the first paint raises FirstDraw), checks the window and closes it.
+    ''' </summary>
     Public Function RunProgram(main As Type, check As Action(Of Form), ParamArray answers() As DialogResult) As List(Of String)
         Dim failure As Exception = Nothing
         Dim before = Application.OpenForms.Cast(Of Form).ToList()
@@ -28,7 +31,9 @@ Public Module Ui
                                    If shown Is Nothing OrElse Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal) Then Return
                                    timer.Stop()
                                    Try
-                                       shown.Refresh()
+                                       For Each schedule In Descendants(shown).OfType(Of Dbi.WinControl.Schedule.dbiSchedule)()
+                                           Paint(schedule)
+                                       Next
                                        check(shown)
                                    Catch ex As Exception
                                        failure = ex
@@ -40,6 +45,10 @@ Public Module Ui
         timer.Dispose()
         If failure IsNot Nothing Then Throw failure
         Return said
+    End Function
+
+    Private Function Descendants(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(child) {child}.Concat(Descendants(child)))
     End Function
 
     ''' <summary>
