@@ -468,13 +468,15 @@ Public Class GanttTests
         Dim text As String = Nothing
         Dim timer As New Timer With {.Interval = 30}
         AddHandler timer.Tick, Sub()
-                                   Dim dialog = Application.OpenForms.OfType(Of AppInstructions)().FirstOrDefault()
-                                   If dialog IsNot Nothing AndAlso text Is Nothing Then text = dialog.UcAppInstructions1.RichTextBoxNotes.Text
+                                   Dim dialog = Application.OpenForms.OfType(Of AppInstructions)().FirstOrDefault(Function(f) f.Modal)
+                                   If dialog Is Nothing Then Return
+                                   timer.Stop()
+                                   text = dialog.UcAppInstructions1.RichTextBoxNotes.Text
+                                   dialog.DialogResult = DialogResult.OK
                                End Sub
         timer.Start()
-        Dim said = Answering(Sub() form.ButtonNotes.PerformClick(), DialogResult.OK)
+        form.ButtonNotes.PerformClick()
         timer.Dispose()
-        Assert.That(said.Single(), [Does].Contain("Instructions"))
         Assert.That(text, [Does].Contain("Gantt Chart Demo"))
     End Sub
 
