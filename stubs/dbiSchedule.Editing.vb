@@ -50,16 +50,18 @@ Namespace Dbi.WinControl.Schedule
 
         ' ---- look-ups ----
 
-        Private Function RowIndexAt(y As Integer) As Integer
+        ''' <summary>The index among the visible rows of the row at y, or -1.</summary>
+        Private Function RowIndexAt(y As Integer, rows As List(Of dbiNodeItem)) As Integer
             If y < RowsTop OrElse y >= RowsBottom Then Return -1
             Dim i = _scrollRow + (y - RowsTop) \ RowHeight
-            Return If(i < VisibleRows().Count, i, -1)
+            Return If(i < rows.Count, i, -1)
         End Function
 
         ''' <summary>The row at a point of the control, or Nothing.</summary>
         Public Function ItemAt(x As Integer, y As Integer) As dbiNodeItem
-            Dim i = RowIndexAt(y)
-            Return If(i < 0, Nothing, VisibleRows()(i))
+            Dim rows = VisibleRows()
+            Dim i = RowIndexAt(y, rows)
+            Return If(i < 0, Nothing, rows(i))
         End Function
 
         Public Function ItemAt(p As Point) As dbiNodeItem
@@ -77,10 +79,11 @@ Namespace Dbi.WinControl.Schedule
         ''' <summary>The bars of the row at a point whose drawn rectangle holds the point.</summary>
         Public Function TimeBarsAt(x As Integer, y As Integer) As TimeBarItemCollection
             Dim result As New TimeBarItemCollection(Nothing)
-            Dim i = RowIndexAt(y)
+            Dim rows = VisibleRows()
+            Dim i = RowIndexAt(y, rows)
             Dim s = ScheduleAt(x)
             If i < 0 OrElse Not s.HasValue Then Return result
-            For Each bar In VisibleRows()(i).TimeBars
+            For Each bar In rows(i).TimeBars
                 Dim r = BarRect(s.Value.Key, s.Value.Value, RowTop(i), bar)
                 r.Inflate(2, 0)
                 If r.Contains(x, y) Then result.Add(bar)
