@@ -30,7 +30,18 @@ Namespace Dbi.WinControl
         Public Property [ReadOnly] As Boolean
         Public Property Header As Boolean
         Public Property UserDrawn As Boolean
+        Private _selected As Boolean
+        ''' <summary>Selecting a row leaves no other row of its control selected, as in a list.</summary>
         Public Property Selected As Boolean
+            Get
+                Return _selected
+            End Get
+            Set(value As Boolean)
+                If value AndAlso Control IsNot Nothing Then Unselect(Control.Items)
+                _selected = value
+                Changed()
+            End Set
+        End Property
         Public Property Expanded As Boolean = True
         Public ReadOnly Property Items As NodeItemCollection
         Public ReadOnly Property TimeBars As TimeBarItemCollection
@@ -76,6 +87,13 @@ Namespace Dbi.WinControl
                 Return Owner.ParentNode.Control
             End Get
         End Property
+
+        Private Shared Sub Unselect(items As NodeItemCollection)
+            For Each item In items
+                item._selected = False
+                Unselect(item.Items)
+            Next
+        End Sub
 
         Friend Sub Changed()
             Dim c = Control

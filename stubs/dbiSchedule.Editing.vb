@@ -236,6 +236,7 @@ Namespace Dbi.WinControl.Schedule
             _drag = DragKind.None
             Capture = False
             If kind = DragKind.None Then Return
+            Invalidate()
             Dim s = _dragSchedule
             Dim row = _dragRow
             Dim bar = _dragBar

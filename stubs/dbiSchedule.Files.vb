@@ -10,7 +10,7 @@ Namespace Dbi.WinControl.Schedule
 
         ''' <summary>
         ''' Writes the title, the schedule objects, the row tree with its bars, and the links
-        ''' between bars to an XML file.
+        ''' between bars to an XML file, with what changes how each is drawn.
         ''' </summary>
         Public Sub WriteXMLData(fileName As String)
             Dim ids As New Dictionary(Of dbiTimeBarItem, Integer)
@@ -18,7 +18,10 @@ Namespace Dbi.WinControl.Schedule
             root.Add(New XElement("Schedules", Schedules.Select(Function(s) New XElement("Schedule",
                 New XAttribute("Start", s.Start.ToString("o")), New XAttribute("End", s.End.ToString("o")),
                 New XAttribute("TimeType", s.TimeType), New XAttribute("TimeDistance", s.TimeDistance),
-                New XAttribute("WeekendColor", s.WeekendColor.ToArgb()), New XAttribute("Visible", s.Visible)))))
+                New XAttribute("WeekendColor", s.WeekendColor.ToArgb()), New XAttribute("Visible", s.Visible),
+                New XAttribute("RulerForeColor", s.RulerForeColor.ToArgb()), New XAttribute("RulerBackColor", s.RulerBackColor.ToArgb()),
+                New XAttribute("RulerFillType", s.RulerFillType), New XAttribute("RulerAlign", s.RulerAlign),
+                New XAttribute("RulerDivisions", s.RulerDivisions)))))
             root.Add(New XElement("Items", Items.Select(Function(i) RowToXml(i, ids))))
             root.Add(New XElement("Links", Links.Where(Function(l) ids.ContainsKey(l.FromTimeBar) AndAlso ids.ContainsKey(l.ToTimeBar)).Select(Function(l) New XElement("Link",
                 New XAttribute("From", ids(l.FromTimeBar)), New XAttribute("To", ids(l.ToTimeBar))))))
@@ -27,7 +30,7 @@ Namespace Dbi.WinControl.Schedule
 
         Private Shared Function RowToXml(row As dbiNodeItem, ids As Dictionary(Of dbiTimeBarItem, Integer)) As XElement
             Dim x As New XElement("Item", New XAttribute("Text", row.Text), New XAttribute("MaxTimeBars", row.MaxTimeBars),
-                New XAttribute("ReadOnly", row.ReadOnly), New XAttribute("Expanded", row.Expanded))
+                New XAttribute("ReadOnly", row.ReadOnly), New XAttribute("Expanded", row.Expanded), New XAttribute("Selected", row.Selected))
             For Each bar In row.TimeBars
                 ids(bar) = ids.Count
                 x.Add(New XElement("TimeBar", New XAttribute("Id", ids(bar)),
@@ -35,7 +38,8 @@ Namespace Dbi.WinControl.Schedule
                     New XAttribute("Text", bar.Text), New XAttribute("Cargo", If(bar.Cargo, "").ToString()),
                     New XAttribute("PercentValue", bar.PercentValue), New XAttribute("Style", bar.Style),
                     New XAttribute("TextAlign", bar.TextAlign), New XAttribute("BackColor", bar.BackColor.ToArgb()),
-                    New XAttribute("ForeColor", bar.ForeColor.ToArgb()), New XAttribute("ReadOnly", bar.ReadOnly)))
+                    New XAttribute("ForeColor", bar.ForeColor.ToArgb()), New XAttribute("ReadOnly", bar.ReadOnly),
+                    New XAttribute("PercentHeight", bar.PercentHeight), New XAttribute("PercentVOffset", bar.PercentVOffset)))
             Next
             For Each child In row.Items
                 x.Add(RowToXml(child, ids))
@@ -54,7 +58,10 @@ Namespace Dbi.WinControl.Schedule
                 Schedules.Add(New dbiScheduleObject(ReadDate(x, "Start"), ReadDate(x, "End")) With {
                     .TimeType = CType([Enum].Parse(GetType(enumTimeType), CStr(x.Attribute("TimeType"))), enumTimeType),
                     .TimeDistance = CInt(x.Attribute("TimeDistance")), .WeekendColor = ReadColor(x, "WeekendColor"),
-                    .Visible = CBool(x.Attribute("Visible"))})
+                    .Visible = CBool(x.Attribute("Visible")), .RulerForeColor = ReadColor(x, "RulerForeColor"), .RulerBackColor = ReadColor(x, "RulerBackColor"),
+                    .RulerFillType = CType([Enum].Parse(GetType(Dbi.enumFillType), CStr(x.Attribute("RulerFillType"))), Dbi.enumFillType),
+                    .RulerAlign = CType([Enum].Parse(GetType(dbiScheduleObject.enumRulerAlign), CStr(x.Attribute("RulerAlign"))), dbiScheduleObject.enumRulerAlign),
+                    .RulerDivisions = CInt(x.Attribute("RulerDivisions"))})
             Next
             Dim bars As New Dictionary(Of Integer, dbiTimeBarItem)
             For Each x In root.Element("Items").Elements("Item")
@@ -67,13 +74,14 @@ Namespace Dbi.WinControl.Schedule
         End Sub
 
         Private Shared Function RowFromXml(x As XElement, bars As Dictionary(Of Integer, dbiTimeBarItem)) As dbiScheduleItem
-            Dim row As New dbiScheduleItem(CStr(x.Attribute("Text"))) With {.MaxTimeBars = CInt(x.Attribute("MaxTimeBars")), .ReadOnly = CBool(x.Attribute("ReadOnly")), .Expanded = CBool(x.Attribute("Expanded"))}
+            Dim row As New dbiScheduleItem(CStr(x.Attribute("Text"))) With {.MaxTimeBars = CInt(x.Attribute("MaxTimeBars")), .ReadOnly = CBool(x.Attribute("ReadOnly")), .Expanded = CBool(x.Attribute("Expanded")), .Selected = CBool(x.Attribute("Selected"))}
             For Each b In x.Elements("TimeBar")
                 Dim bar As New dbiTimeBarItem(ReadDate(b, "Start"), ReadDate(b, "End")) With {
                     .Text = CStr(b.Attribute("Text")), .Cargo = CStr(b.Attribute("Cargo")), .PercentValue = CInt(b.Attribute("PercentValue")),
                     .Style = CType([Enum].Parse(GetType(dbiTimeBarItem.enumStyle), CStr(b.Attribute("Style"))), dbiTimeBarItem.enumStyle),
                     .TextAlign = CType([Enum].Parse(GetType(dbiTimeBarItem.enumTextAlign), CStr(b.Attribute("TextAlign"))), dbiTimeBarItem.enumTextAlign),
-                    .BackColor = ReadColor(b, "BackColor"), .ForeColor = ReadColor(b, "ForeColor"), .ReadOnly = CBool(b.Attribute("ReadOnly"))}
+                    .BackColor = ReadColor(b, "BackColor"), .ForeColor = ReadColor(b, "ForeColor"), .ReadOnly = CBool(b.Attribute("ReadOnly")),
+                    .PercentHeight = CInt(b.Attribute("PercentHeight")), .PercentVOffset = CInt(b.Attribute("PercentVOffset"))}
                 bars(CInt(b.Attribute("Id"))) = bar
                 row.TimeBars.Add(bar)
             Next
@@ -96,7 +104,6 @@ Namespace Dbi.WinControl.Schedule
         Public Sub PrintPreview()
             Using doc As New PrintDocument(), dialog As New PrintPreviewDialog()
                 doc.DocumentName = PrintTitle
-                doc.DefaultPageSettings.Landscape = True
                 AddHandler doc.PrintPage, AddressOf PrintChartPage
                 dialog.Document = doc
                 dialog.Size = New Size(900, 700)

@@ -691,12 +691,22 @@ Namespace Dbi.WinControl.Schedule
             Dim be As New UserDrawnBarEventArgs With {.Graphics = g, .Rect = r, .TimeBarItem = bar}
             RaiseEvent UserDrawnBar(Me, be)
             Dim fore = If(bar.ForeColor.IsEmpty, TimeBarForeColor, bar.ForeColor)
+            ' A Border-style bar is a milestone; a registered milestone style gives its mark and colour.
+            Dim milestone = If(bar.Style = dbiTimeBarItem.enumStyle.Border, TimeBarStyles.FirstOrDefault(Function(t) t.Milestone), Nothing)
+            Dim borderFore = If(milestone Is Nothing, TimeBarBorderColor, milestone.ForeColor)
             If be.PaintBar Then
                 If bar.Style = dbiTimeBarItem.enumStyle.Border Then
-                    Using pen As New Pen(If(bar.IsSelected, BarSelectBorderColor, TimeBarBorderColor), If(bar.IsSelected, 3, 2))
-                        g.DrawRectangle(pen, r)
-                    End Using
-                    fore = If(bar.ForeColor.IsEmpty, TimeBarBorderColor, bar.ForeColor)
+                    If milestone IsNot Nothing Then
+                        Using b As New SolidBrush(milestone.ForeColor)
+                            g.FillRectangle(b, r.X, r.Y + (r.Height - milestone.BarHeight) \ 2, Math.Max(r.Width, 2 * milestone.BarHeight), Math.Max(1, milestone.BarHeight))
+                        End Using
+                    End If
+                    If milestone Is Nothing OrElse bar.IsSelected Then
+                        Using pen As New Pen(If(bar.IsSelected, BarSelectBorderColor, TimeBarBorderColor), If(bar.IsSelected, 3, 2))
+                            g.DrawRectangle(pen, r)
+                        End Using
+                    End If
+                    fore = If(bar.ForeColor.IsEmpty, borderFore, bar.ForeColor)
                 Else
                     Dim back = If(bar.BackColor.IsEmpty, TimeBarBackColor, bar.BackColor)
                     If bar.IsSelected AndAlso Not BarSelectBackColor.IsEmpty Then back = ControlPaint.Light(back)
@@ -720,7 +730,7 @@ Namespace Dbi.WinControl.Schedule
                 If bar.TextAlign = dbiTimeBarItem.enumTextAlign.Right Then
                     If g.MeasureString(bar.Text, f).Width > r.Width Then
                         textRect = New Rectangle(r.Right + 2, r.Y, 400, r.Height)
-                        If bar.Style = dbiTimeBarItem.enumStyle.Border Then fore = TimeBarBorderColor
+                        If bar.Style = dbiTimeBarItem.enumStyle.Border Then fore = borderFore
                     Else
                         align = ContentAlignment.MiddleRight
                     End If

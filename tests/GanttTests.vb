@@ -114,7 +114,12 @@ Public Class GanttTests
                                        Assert.That(Parameters().LabelTitle.Text, [Is].EqualTo("New Gantt Chart"))
                                    End Sub, DialogResult.OK, DialogResult.Yes)
         Assert.That(dbicScheduleGanttDemo.My.MySettings.Default.FirstTimeRun, [Is].False)
-        said = RunProgram(GetType(Form1), Sub(f) form = DirectCast(f, Form1), DialogResult.No, DialogResult.Cancel)
+        said = RunProgram(GetType(Form1), Sub(f)
+                                              form = DirectCast(f, Form1)
+                                              WaitFor(Function() Not form.TimerClearLoad.Enabled)
+                                              Assert.That(Parameters().LabelTitle.Text, [Is].EqualTo("New Gantt Chart"), "Cancel in the load dialog falls back to a new chart")
+                                              Assert.That(form.PanelGanttParameters.Controls.Count = 1 AndAlso form.PanelGanttParameters.Visible)
+                                          End Sub, DialogResult.No, DialogResult.Cancel)
         Assert.That(said.Count, [Is].EqualTo(2), "no instructions the second time: the question, then the load dialog")
         Assert.That(said(0), [Does].Contain("Create New a Chart?"))
     End Sub
@@ -175,6 +180,7 @@ Public Class GanttTests
         Drop("Phase", phase.Items(0))
         Rename("Build")
         Assert.That(chart.VisibleRows().Select(Function(r) r.Level & r.Text), [Is].EqualTo({"1Apollo", "2Design", "3Sketch", "3Review", "2Build"}))
+        Assert.That(chart.VisibleRows().Where(Function(r) r.Selected).Select(Function(r) r.Text), [Is].EqualTo({"Build"}), "one selected row")
         Assert.That(project.MaxTimeBars = 0 AndAlso phase.MaxTimeBars = 0 AndAlso phase.Items(0).MaxTimeBars <> 0)
         Assert.That(form.StateOfForm, [Is].EqualTo(Form1.FormState.ChartNotSaved))
     End Sub
@@ -191,6 +197,7 @@ Public Class GanttTests
         Assert.That(milestone.Start, [Is].EqualTo(monday.AddDays(10)))
         Assert.That(chart.Links.LinksTo(late, 0), [Is].SameAs(milestone))
         Assert.That(chart.Links.LinksToCount(early), [Is].EqualTo(0))
+        Assert.That(Paint(chart).GetPixel(X(monday.AddDays(10)) + 1, Y(task)).ToArgb(), [Is].EqualTo(Color.Black.ToArgb()), "a black mark on the white row")
         Drop("Milestone", task.Parent, monday.AddDays(12))
         Assert.That(Enumerable.Count(task.Parent.TimeBars, Function(b) chart.IsMilestone(b)), [Is].EqualTo(0), "only task rows take milestones")
     End Sub
@@ -240,6 +247,7 @@ Public Class GanttTests
         Drop("Milestone", task, monday.AddDays(6))
         Drag(chart, X(monday.AddDays(2)), Y(task), X(monday.AddDays(4)), Y(task))
         Assert.That(task.TimeBars.Select(Function(b) Days(b)), [Is].EqualTo({"06-08", "09-09", "11-11"}))
+        Assert.That(task.TimeBars(2).Text, [Does].EndWith(monday.AddDays(8).ToShortDateString()), "a moved milestone is relabelled")
         Assert.That(Days(task.Parent.TimeBars.Single()), [Is].EqualTo("06-08"))
         Assert.That(Days(chart.Items(0).TimeBars.Single()), [Is].EqualTo("06-08"))
     End Sub
@@ -251,6 +259,7 @@ Public Class GanttTests
         Drop("Milestone", task, monday.AddDays(4))
         Drag(chart, X(monday.AddDays(3)) - 1, Y(task), X(monday.AddDays(5)), Y(task))
         Assert.That(task.TimeBars.Select(Function(b) Days(b)), [Is].EqualTo({"04-08", "09-09"}))
+        Assert.That(task.TimeBars(1).Text, [Does].EndWith(monday.AddDays(6).ToShortDateString()), "a moved milestone is relabelled")
         Drag(chart, X(monday.AddDays(1)) + 1, Y(task), X(monday.AddDays(2)), Y(task))
         Assert.That(task.TimeBars.Select(Function(b) Days(b)), [Is].EqualTo({"05-08", "09-09"}), "moving the start alone moves nothing else")
     End Sub
@@ -310,7 +319,8 @@ Public Class GanttTests
                                         day(1) & " to " & day(3) & vbCrLf & "Assigned To: Unassigned" & vbCrLf & "0% complete",
                                         day(4) & vbCrLf & "Assigned To: Unassigned" & vbCrLf & "0% complete",
                                         "Milestone ... " & day(8)}))
-        Assert.That(chart.EditMode, [Is].EqualTo(enumEditMode.None), "hovering the phase row")
+        Assert.That(chart.EditMode, [Is].EqualTo(enumEditMode.Normal), "a task row hovered after the phase row")
+        Assert.That(DrawBar(phase.Items(0), 10, 12), [Is].Not.Null)
     End Sub
 
     <Test>
@@ -410,9 +420,11 @@ Public Class GanttTests
         Assert.That(said.Last(), [Does].Contain("Chart saved successfully."))
         Assert.That(IO.File.Exists(chartFile) AndAlso IO.File.Exists(chartFile.Replace(".xml", "_Resources.GCR")))
         Assert.That(form.StateOfForm, [Is].EqualTo(Form1.FormState.ChartSaved))
+        Dim saved = Paint(chart)
 
         Answering(Sub() form.ButtonClearChart.PerformClick(), DialogResult.Yes, DialogResult.Yes)
         Assert.That(chart.Items, [Is].Empty)
+        Assert.That(form.ButtonEditChart.Enabled, [Is].False, "a cleared form has no chart to edit")
         Assert.That(Parameters().LabelTitle.Text, [Is].EqualTo("New Gantt Chart"))
         form.OpenFileDialogLoadChart.FileName = chartFile
         Answering(Sub() form.ButtonLoadChart.PerformClick(), DialogResult.OK)
@@ -427,6 +439,8 @@ Public Class GanttTests
         Assert.That(chart.IsMilestone(loaded(1)) AndAlso chart.Links.LinksTo(loaded(0), 0) Is loaded(1))
         Assert.That(Summary(chart.Items(0).Items(0)), [Is].EqualTo("Unassigned 4"))
         Assert.That(form.StateOfForm, [Is].EqualTo(Form1.FormState.ChartSaved))
+        Dim loadedPicture = Paint(chart)
+        Assert.That(Enumerable.Range(0, saved.Width * saved.Height).Count(Function(i) saved.GetPixel(i Mod saved.Width, i \ saved.Width) <> loadedPicture.GetPixel(i Mod saved.Width, i \ saved.Width)), [Is].EqualTo(0), "pixels changed by Save and Load")
     End Sub
 
     <Test>
@@ -461,6 +475,7 @@ Public Class GanttTests
         Assert.That(pages, [Is].GreaterThan(0))
         Assert.That(chart.PrintTitle, [Is].EqualTo("Plan"))
         Assert.That(chart.PrintSubTitle, [Does].StartWith("Printed: " & Date.Today.ToShortDateString()))
+        Assert.That(chart.PrintSubTitle, [Does].EndWith(Date.Now.ToShortTimeString()).Or.EndWith(Date.Now.AddMinutes(-1).ToShortTimeString()))
     End Sub
 
     <Test>

@@ -718,12 +718,14 @@ Public Class Form1
 
 
     ''' <summary>
-    ''' Hovering a project or phase row sets the control's edit mode to None.
+    ''' Hovering a project or phase row sets the control's edit mode to None, a task row back to Normal.
     ''' </summary>
     Private Sub DbiSchedule1_ItemMouseOver(sender As Object, e As ItemMouseOverEventArgs) Handles DbicSchedule1.ItemMouseOver
         If e.ScheduleItem IsNot Nothing Then
             If e.ScheduleItem.Level < 3 Then
                 DbicSchedule1.EditMode = Dbi.WinControl.Schedule.enumEditMode.None
+            Else
+                DbicSchedule1.EditMode = Dbi.WinControl.Schedule.enumEditMode.Normal
             End If
         End If
     End Sub
@@ -831,6 +833,8 @@ Public Class Form1
                 SetResourcesListBox()
             End If
 
+            StateOfForm = FormState.NoChart
+            SetFormState()
             GetGantt("New")
 
         End If
@@ -851,7 +855,7 @@ Public Class Form1
 
     Private Sub ButtonPrintChart_Click(sender As Object, e As EventArgs) Handles ButtonPrintChart.Click
         DbicSchedule1.PrintTitle = DbicSchedule1.TitleText
-        DbicSchedule1.PrintSubTitle = "Printed: " & DateTime.Today.ToShortDateString & " ... " & DateTime.Today.ToShortTimeString
+        DbicSchedule1.PrintSubTitle = "Printed: " & DateTime.Today.ToShortDateString & " ... " & DateTime.Now.ToShortTimeString
         DbicSchedule1.PrintPreview()
     End Sub
 
@@ -894,8 +898,10 @@ Public Class Form1
             LoadChart(Chart2Load)
 
         Else
+            TimerShowLoad.Enabled = False
             TimerClearLoad.Enabled = True
             If StateOfForm = FormState.NoChart Then
+                TimerClearLoad_Tick(Nothing, Nothing)
                 GetGantt("New")
             End If
         End If
@@ -1378,6 +1384,7 @@ Public Class Form1
             myTB = DbicSchedule1.Links.LinksTo(objBarMoved, 0)
             myTB.Start = myTB.Start.Add(BarMovedSpan)
             myTB.End = myTB.End.Add(BarMovedSpan)
+            SetTimeBarText(myTB)
             objBarMoved = myTB
             ' When the chain enters another phase, the finished phase is summed, so each phase
             ' touched is rebuilt once; the last one is summed after the loop.
@@ -1405,6 +1412,7 @@ Public Class Form1
             myTB = DbicSchedule1.Links.LinksTo(objBarSized, 0)
             myTB.Start = myTB.Start.Add(EndDelta)
             myTB.End = myTB.End.Add(EndDelta)
+            SetTimeBarText(myTB)
             objBarSized = myTB
             If GetPhase(objBarSized) IsNot phase2Sum Then
                 SumPhase(phase2Sum)
