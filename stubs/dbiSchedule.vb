@@ -511,15 +511,16 @@ Namespace Dbi.WinControl.Schedule
             If HeaderLine Then PaintLine(g, scheds, timeline, HeaderTop, HeaderLineHeight, False)
 
             PaintBackground(g, New Rectangle(0, RulerTop, ListWidth, RowsTop - RulerTop), If(CornerColor.IsEmpty, RulerBackColor, CornerColor), Color.Empty, Dbi.enumFillType.Solid)
+
+            PaintBackground(g, New Rectangle(0, RowsTop, ListWidth, RowsBottom - RowsTop), ListBackColor, Color.Empty, Dbi.enumFillType.Solid)
+            PaintBackground(g, New Rectangle(ListWidth, RowsTop, timeline.Width, RowsBottom - RowsTop), ScheduleBackColor, Color.Empty, Dbi.enumFillType.Solid)
+            PaintRows(g, scheds, timeline)
+            ' The ruler comes after the rows, so a line drawn at its bottom edge stays on top of them.
             g.SetClip(timeline)
             For Each p In scheds
                 PaintRuler(g, p.Key, p.Value)
             Next
             g.ResetClip()
-
-            PaintBackground(g, New Rectangle(0, RowsTop, ListWidth, RowsBottom - RowsTop), ListBackColor, Color.Empty, Dbi.enumFillType.Solid)
-            PaintBackground(g, New Rectangle(ListWidth, RowsTop, timeline.Width, RowsBottom - RowsTop), ScheduleBackColor, Color.Empty, Dbi.enumFillType.Solid)
-            PaintRows(g, scheds, timeline)
 
             If FooterLine Then PaintLine(g, scheds, timeline, FooterTop, FooterLineHeight, True)
 

@@ -124,6 +124,7 @@ Public Class UserDrawnScheduleTests
         Assert.That(titles(0), [Is].EqualTo(Date.Today.ToLongDateString() & " | Week " & week))
         Dim rulerHeight = schedule.RowsTop - schedule.RulerTop
         Assert.That(pic.GetPixel(X(7.9), schedule.RowsTop - 2).ToArgb(), [Is].EqualTo(Color.Gray.ToArgb()), "the steps")
+        Assert.That(pic.GetPixel(X(7.9), schedule.RowsTop).ToArgb(), [Is].EqualTo(Color.Black.ToArgb()), "the bottom line")
         Assert.That(pic.GetPixel(X(17) - 150, schedule.RulerTop + 10).ToArgb(), [Is].EqualTo(Color.FromArgb(&HDD, &HDD, &HDD).ToArgb()), "the truck")
         Box("chkUserDrawnRuler").Checked = False
         Box("chkUserDrawnTitle").Checked = False
