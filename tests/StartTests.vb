@@ -40,6 +40,8 @@ Public Class StartTests
 
     <Test>
     Public Sub NoteDialogOpensOnTheNoteAsItHoldsIt()
+        Dim terminal = Console.Out, written As New IO.StringWriter()
+        Console.SetOut(written)
         RunProgram(GetType(ScheduleNotes.Program),
             Sub(f)
                 Dim dialog = DirectCast(f, ScheduleNotes.MeetingRoomNoteDialog)
@@ -54,6 +56,8 @@ Public Class StartTests
                 Assert.That(dialog.NotesImageList.Images.Count, [Is].EqualTo(5))
                 Assert.That(dialog.RadioButtonIconDefault.Image, [Is].Not.Null)
             End Sub)
+        Console.SetOut(terminal)
+        Assert.That(written.ToString(), [Does].Contain(": text ""Projector booked for the evening talk"", locked True, icon 1, image MiddleLeft, schedule the room's"), "the note as the dialog left it")
     End Sub
 
     <Test>
@@ -91,6 +95,8 @@ Public Class StartTests
                 Assert.That(middle.B, [Is].GreaterThan(middle.R + 60), "the arrow's blue gradient")
                 Dim oval = s.BarRect(placed.Key, placed.Value, s.RowTop(3), s.Items(3).TimeBars(0))
                 Assert.That(pic.GetPixel(oval.X + 1, oval.Y + 1).ToArgb(), [Is].Not.EqualTo(s.TimeBarBackColor.ToArgb()), "no plain bar under the oval")
+                Dim stitched = s.BarRect(placed.Key, placed.Value, s.RowTop(6), s.Items(6).TimeBars(0))
+                Assert.That(Enumerable.Range(stitched.X, stitched.Width).Where(Function(x) pic.GetPixel(x, stitched.Y + 10).ToArgb() <> Color.FromArgb(&HDD, &HDD, &HDD).ToArgb()), [Is].Empty, "no gap in the bar stitched from images")
             End Sub)
     End Sub
 End Class
