@@ -511,7 +511,6 @@ Namespace Dbi.WinControl.Schedule
             If HeaderLine Then PaintLine(g, scheds, timeline, HeaderTop, HeaderLineHeight, False)
 
             PaintBackground(g, New Rectangle(0, RulerTop, ListWidth, RowsTop - RulerTop), If(CornerColor.IsEmpty, RulerBackColor, CornerColor), Color.Empty, Dbi.enumFillType.Solid)
-
             PaintBackground(g, New Rectangle(0, RowsTop, ListWidth, RowsBottom - RowsTop), ListBackColor, Color.Empty, Dbi.enumFillType.Solid)
             PaintBackground(g, New Rectangle(ListWidth, RowsTop, timeline.Width, RowsBottom - RowsTop), ScheduleBackColor, Color.Empty, Dbi.enumFillType.Solid)
             PaintRows(g, scheds, timeline)
