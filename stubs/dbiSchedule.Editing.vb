@@ -140,13 +140,12 @@ Namespace Dbi.WinControl.Schedule
             Return s.Value + CInt(Math.Round((x - s.Value) / GridFrequency)) * GridFrequency
         End Function
 
-        Private Sub SelectOnly(row As dbiNodeItem, bar As dbiTimeBarItem, items As NodeItemCollection)
+        Private Sub SelectOnly(bar As dbiTimeBarItem, items As NodeItemCollection)
             For Each item In items
-                If row IsNot Nothing Then item.Selected = item Is row
                 For Each b In item.TimeBars
                     b.IsSelected = b Is bar
                 Next
-                SelectOnly(row, bar, item.Items)
+                SelectOnly(bar, item.Items)
             Next
         End Sub
 
@@ -164,7 +163,8 @@ Namespace Dbi.WinControl.Schedule
             Dim row = ItemAt(e.X, e.Y)
             If row Is Nothing Then Return
             If e.X < ListWidth Then
-                SelectOnly(row, Nothing, Items)
+                row.Selected = True
+                SelectOnly(Nothing, Items)
                 Invalidate()
                 RaiseEvent NodeClick(Me, New NodeClickEventArgs With {.NodeItem = row, .Button = e.Button})
                 Return
@@ -174,7 +174,7 @@ Namespace Dbi.WinControl.Schedule
             Dim bars = TimeBarsAt(e.X, e.Y)
             If bars.Count > 0 Then
                 Dim bar = bars(bars.Count - 1)
-                SelectOnly(Nothing, bar, Items)
+                SelectOnly(bar, Items)
                 Invalidate()
                 RaiseEvent TimeBarClick(Me, New TimeBarClickEventArgs With {.Button = e.Button, .TimeBarItem = bar, .ScheduleItem = row})
                 If e.Button = MouseButtons.Left AndAlso CanEdit(row) AndAlso Not bar.ReadOnly Then
@@ -183,7 +183,7 @@ Namespace Dbi.WinControl.Schedule
                     BeginDrag(e.Location, row, bar, s.Value)
                 End If
             Else
-                SelectOnly(Nothing, Nothing, Items)
+                SelectOnly(Nothing, Items)
                 Invalidate()
                 RaiseEvent ScheduleClick(Me, New ScheduleClickEventArgs With {.X = e.X, .Y = e.Y, .Button = e.Button})
                 If e.Button = MouseButtons.Left AndAlso CanEdit(row) AndAlso TakesBars(row) Then
