@@ -169,7 +169,7 @@ Namespace Dbi.WinControl.Schedule
             Border
         End Enum
 
-        Public Property Cargo As Object = ""
+        Public Property Cargo As Object
         Public Property PercentValue As Integer
         Public Property PercentHeight As Integer = 6
         Public Property PercentVOffset As Integer

@@ -335,7 +335,12 @@ Public Class GanttTests
         Assert.That(phase.Items(0).Text, [Is].EqualTo("Drafts"))
         Mouse(chart, "MouseDown", 20, Y(phase.Items(1)), MouseButtons.Right)
         form.DeleteListItem.PerformClick()
+        form.DeleteListItem.PerformClick()
         Assert.That(phase.Items.Select(Function(t) t.Text), [Is].EqualTo({"Drafts"}))
+        Mouse(chart, "MouseMove", X(monday.AddDays(2)), Y(phase.Items(0)), MouseButtons.None)
+        Mouse(chart, "MouseDown", 20, chart.RowTop(chart.VisibleRows().Count) + 2, MouseButtons.Right)
+        form.DeleteListItem.PerformClick()
+        Assert.That(chart.VisibleRows().Count, [Is].EqualTo(3), "Delete with no row chosen deletes nothing")
         Assert.That(Days(phase.TimeBars.Single()), [Is].EqualTo("04-06"))
         Mouse(chart, "MouseDown", 20, Y(project), MouseButtons.Right)
         form.DeleteListItem.PerformClick()
@@ -385,6 +390,7 @@ Public Class GanttTests
         form.ButtonCancelAddResource.PerformClick()
         Assert.That(form.ButtonAddResource.Enabled AndAlso Not form.TextBoxResourceName.Enabled)
         bar.Cargo = "Bob"
+        Drop("Milestone", phase.Items(0), monday.AddDays(4))
         form.ListBoxResources.SelectedItem = "Bob"
         Answering(Sub() form.ButtonDeleteResource.PerformClick(), DialogResult.Yes)
         Assert.That(form.ListBoxResources.Items.Cast(Of String)(), [Is].EqualTo({"Ann", "Unassigned"}))
@@ -414,6 +420,18 @@ Public Class GanttTests
         AddResource("Ann")
         form.ButtonCloseResources.PerformClick()
         bar.PercentValue = 30
+        Dim timer As New Timer With {.Interval = 30}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                                   If dialog Is Nothing OrElse Not form.PanelGanttParameters.Controls.OfType(Of Label).Any() Then Return
+                                   timer.Stop()
+                                   dialog.DialogResult = DialogResult.Cancel
+                               End Sub
+        timer.Start()
+        form.ButtonLoadChart.PerformClick()
+        timer.Dispose()
+        WaitFor(Function() Not form.PanelGanttParameters.Visible)
+        Assert.That(chart.VisibleRows().Count = 4 AndAlso chart.Schedules.Count = 1, "the open chart stays when Load is cancelled")
         Dim chartFile = IO.Path.Combine(form.ChartsDirectory.Replace("\", "/"), "Plan.xml")
         IO.File.Delete(chartFile)
         Dim said = Answering(Sub() form.ButtonSaveChart.PerformClick(), DialogResult.OK, DialogResult.OK)
@@ -441,6 +459,29 @@ Public Class GanttTests
         Assert.That(form.StateOfForm, [Is].EqualTo(Form1.FormState.ChartSaved))
         Dim loadedPicture = Paint(chart)
         Assert.That(Enumerable.Range(0, saved.Width * saved.Height).Count(Function(i) saved.GetPixel(i Mod saved.Width, i \ saved.Width) <> loadedPicture.GetPixel(i Mod saved.Width, i \ saved.Width)), [Is].EqualTo(0), "pixels changed by Save and Load")
+    End Sub
+
+    <Test>
+    Public Sub ChartUnderAnUpperCaseExtensionSavesAndLoadsWithoutItsResourcesFile()
+        DrawBar(BuildTree("Sketch").Items(0).Items(0), 1, 3)
+        form.ButtonResources.PerformClick()
+        AddResource("Ann")
+        form.ButtonCloseResources.PerformClick()
+        Dim chartFile = IO.Path.Combine(form.ChartsDirectory.Replace("\", "/"), "Upper.XML")
+        Dim resourcesFile = chartFile.Replace(".XML", "_Resources.GCR")
+        form.CurrentChartFile = chartFile
+        Answering(Sub() form.ButtonSaveChart.PerformClick(), DialogResult.OK, DialogResult.OK)
+        Assert.That(IO.File.Exists(chartFile) AndAlso IO.File.Exists(resourcesFile))
+        IO.File.Delete(resourcesFile)
+        Answering(Sub() form.ButtonClearChart.PerformClick(), DialogResult.Yes, DialogResult.No)
+        form.OpenFileDialogLoadChart.FileName = chartFile
+        Dim said = Answering(Sub()
+                                 form.ButtonLoadChart.PerformClick()
+                                 WaitFor(Function() Not form.TimerClearLoad.Enabled AndAlso Not form.TimerLoadResources.Enabled)
+                             End Sub, DialogResult.OK, DialogResult.OK)
+        Assert.That(said.Last(), [Does].Contain("Upper_Resources.GCR"), "the missing file is named")
+        Assert.That(chart.VisibleRows().Count, [Is].EqualTo(3))
+        Assert.That(form.ListBoxResources.Items.Cast(Of String)(), [Is].EqualTo({"Unassigned"}))
     End Sub
 
     <Test>
@@ -490,6 +531,7 @@ Public Class GanttTests
                                    dialog.DialogResult = DialogResult.OK
                                End Sub
         timer.Start()
+        Environment.CurrentDirectory = IO.Path.GetTempPath()
         form.ButtonNotes.PerformClick()
         timer.Dispose()
         Assert.That(text, [Does].Contain("Gantt Chart Demo"))

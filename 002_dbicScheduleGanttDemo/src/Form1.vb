@@ -387,6 +387,7 @@ Public Class Form1
                 TB.Text = "    Milestone " & e.TimeBarItem.Start.ToShortDateString
                 TB.TextAlign = dbiTimeBarItem.enumTextAlign.Right
                 TB.Style = dbiTimeBarItem.enumStyle.Border
+                TB.Cargo = ""
                 e.ScheduleItem.TimeBars.Add(TB)
                 ' Starts with the first bar in the row, then keeps whichever later bar, other than
                 ' the milestone, ends latest. That bar is linked to the milestone so chain shifts
@@ -798,6 +799,7 @@ Public Class Form1
     ''' chosen here matches what RemoveTask, RemovePhase or RemoveProject reads.
     ''' </summary>
     Private Sub DeleteListItem_Click(sender As Object, e As EventArgs) Handles DeleteListItem.Click
+        If SelectedItem Is Nothing Then Exit Sub
         Select Case SelectedItem.Level
             Case 1 'project
                 RemoveProject()
@@ -806,6 +808,7 @@ Public Class Form1
             Case 3 'task
                 RemoveTask()
         End Select
+        SelectedItem = Nothing
         StateOfForm = FormState.ChartNotSaved
         SetFormState()
 
@@ -867,12 +870,12 @@ Public Class Form1
 
     ''' <summary>
     ''' Writes the chart and its resource list side by side. Example: Charts\Plan.xml also writes
-    ''' Charts\Plan_Resources.GCR. The name is cut at the first, case-sensitive, occurrence of .xml.
+    ''' Charts\Plan_Resources.GCR. The name's extension, in any case, is cut off.
     ''' </summary>
     Private Sub SaveFileDialogChart_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles SaveFileDialogChart.FileOk
         Dim Chart2Save As String = SaveFileDialogChart.FileName
         Dim Resources2Save As String
-        Dim dI As Integer = Chart2Save.IndexOf(".xml")
+        Dim dI As Integer = Chart2Save.Length - Path.GetExtension(Chart2Save).Length
         Resources2Save = Chart2Save.Substring(0, dI)
         Resources2Save &= "_Resources.GCR"
         DbicSchedule1.WriteXMLData(Chart2Save)
@@ -888,9 +891,12 @@ Public Class Form1
     ''' <summary>
     ''' TimerShowLoad is started before the modal dialog; when it ticks after 600 ms it empties the
     ''' schedule and shows a Loading label in PanelGanttParameters. On cancel, TimerClearLoad is
-    ''' started to remove the label, and a form with no chart yet falls back to a new chart.
+    ''' started to remove the label, and a form with no chart yet falls back to a new chart; an
+    ''' open chart that the tick emptied gets its schedules and rows back.
     ''' </summary>
     Private Sub ButtonLoadChart_Click(sender As Object, e As EventArgs) Handles ButtonLoadChart.Click
+        Dim OpenSchedules As New List(Of dbiScheduleObject)(DbicSchedule1.Schedules)
+        Dim OpenItems As New List(Of Dbi.WinControl.dbiNodeItem)(DbicSchedule1.Items)
         TimerShowLoad.Enabled = True
 
         If OpenFileDialogLoadChart.ShowDialog() = DialogResult.OK Then
@@ -903,6 +909,9 @@ Public Class Form1
             If StateOfForm = FormState.NoChart Then
                 TimerClearLoad_Tick(Nothing, Nothing)
                 GetGantt("New")
+            ElseIf DbicSchedule1.Schedules.Count = 0 Then
+                OpenSchedules.ForEach(AddressOf DbicSchedule1.Schedules.Add)
+                OpenItems.ForEach(AddressOf DbicSchedule1.Items.Add)
             End If
         End If
 
@@ -1336,11 +1345,18 @@ Public Class Form1
     End Sub
     ''' <summary>
     ''' Reads the resource file named by LoadChart, refreshes the list box and menu, then removes
-    ''' the Loading label through TimerClearLoad.
+    ''' the Loading label through TimerClearLoad. A file that can't be read is reported, and the
+    ''' list then holds only Unassigned.
     ''' </summary>
     Private Sub LoadResources()
         If GanntChartResources Is Nothing Then GanntChartResources = New ChartResources
-        GanntChartResources.CRReadXML(CurrentResourcesFile)
+        Try
+            GanntChartResources.CRReadXML(CurrentResourcesFile)
+        Catch ex As Exception
+            MessageBox.Show(Me, ex.Message, "Resources Not Loaded")
+            GanntChartResources = New ChartResources
+            GanntChartResources.Resources.Add("Unassigned")
+        End Try
         SetResourcesListBox()
         SetResourceMenuItems()
         TimerClearLoad.Enabled = True
@@ -1491,7 +1507,7 @@ Public Class Form1
         End If
 
         Dim Resources2Load As String
-        Dim dI As Integer = Chart2Save.IndexOf(".xml")
+        Dim dI As Integer = Chart2Save.Length - Path.GetExtension(Chart2Save).Length
         Resources2Load = Chart2Save.Substring(0, dI)
         Resources2Load &= "_Resources.GCR"
         CurrentResourcesFile = Resources2Load
