@@ -832,6 +832,7 @@ Public Class Form1
             Dim ClrResources As DialogResult = MessageBox.Show(Me, "Clear Resources?", "Confirm Action", MessageBoxButtons.YesNo)
             If ClrResources = DialogResult.Yes Then
                 GanntChartResources = New ChartResources
+                GanntChartResources.Resources.Add("Unassigned")
                 SetResourceMenuItems()
                 SetResourcesListBox()
             End If
@@ -1038,9 +1039,7 @@ Public Class Form1
                     GanntChartResources.Resources.RemoveAt(i)
                 End If
 
-                ' The text is stored untrimmed, while the duplicate check above used the trimmed
-                ' form.
-                Dim newResource As String = TextBoxResourceName.Text
+                Dim newResource As String = TextBoxResourceName.Text.Trim
                 GanntChartResources.Resources.Add(newResource)
                 GanntChartResources.Resources.Sort()
                 Dim unassigned As String = "Unassigned"
@@ -1251,8 +1250,8 @@ Public Class Form1
     ''' <summary>
     ''' Rebuilds a phase's single summary bar from its tasks: it runs from the earliest start to the
     ''' latest end of the non-milestone bars, is red and read-only, holds per-resource working days
-    ''' in its Tag, and then triggers SumProject. A phase whose tasks have no such bars keeps
-    ''' whatever summary bar it had.
+    ''' in its Tag, and then triggers SumProject. A phase whose tasks have no such bars loses
+    ''' its summary bar.
     ''' </summary>
     Private Sub SumPhase(ByVal Phase2Sum As dbiScheduleItem)
         If Phase2Sum IsNot Nothing Then
@@ -1293,13 +1292,17 @@ Public Class Form1
                 ptb.ReadOnly = True
                 Phase2Sum.TimeBars.Add(ptb)
                 SumProject(Phase2Sum.Parent)
+            Else
+                Phase2Sum.TimeBars.Clear()
+                SumProject(Phase2Sum.Parent)
             End If
         End If
     End Sub
     ''' <summary>
     ''' Spans the project bar over its phases' summary bars, then totals resources directly from the
     ''' task bars. Unlike SumPhase it does not skip Border-style milestone bars; a one-hour
-    ''' milestone within one day adds 0 days. Nothing is replaced when no phase has a bar.
+    ''' milestone within one day adds 0 days. A project whose phases have no bar loses its
+    ''' summary bar.
     ''' </summary>
     Private Sub SumProject(ByVal Project2Sum As dbiScheduleItem)
         Dim minDate As Date = Date.MaxValue
@@ -1341,6 +1344,8 @@ Public Class Form1
             ' Clearing before Add keeps exactly one summary bar on the project row.
             Project2Sum.TimeBars.Clear()
             Project2Sum.TimeBars.Add(ptb)
+        Else
+            Project2Sum.TimeBars.Clear()
         End If
     End Sub
     ''' <summary>

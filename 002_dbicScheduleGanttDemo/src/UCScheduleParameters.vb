@@ -9,7 +9,8 @@ Imports Dbi
 ''' panel and host form, and the FormState string picks edit or new mode. Load then fills the fields
 ''' from defaults or from Schedules(0). OK validates the input, writes it to the chart and host
 ''' form, and sets the form state before calling SetFormState. It then clears and hides the host
-''' panel, which removes this control, while Cancel only clears and hides the panel.
+''' panel, which removes this control, while Cancel only clears and hides the panel; both then
+''' dispose of this control.
 ''' </summary>
 Public Class UCScheduleParameters
 
@@ -138,6 +139,7 @@ Public Class UCScheduleParameters
             _HostPanel.Visible = False
             ' Only the OK path re-enables the chart.
             _ScheduleControl.Enabled = True
+            Dispose()
         Else
             MessageBox.Show("End Date cannot be less than Start Date", "Validation Error")
             DateTimePickerEnd.Value = DateTimePickerStart.Value.AddDays(6)
@@ -147,6 +149,7 @@ Public Class UCScheduleParameters
     Private Sub ButtonCancel_Click(sender As Object, e As EventArgs) Handles ButtonCancel.Click
         _HostPanel.Controls.Clear()
         _HostPanel.Visible = False
+        Dispose()
     End Sub
     Private Sub TextBoxTitle_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBoxTitle.KeyDown
         ' The first keystroke clears the placeholder; later keys keep the text, because the color
