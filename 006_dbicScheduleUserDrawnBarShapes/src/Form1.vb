@@ -460,7 +460,7 @@ Public Class Form1
         End If
         'Draw the end image, but just enough so you see the draw
         'rather than a bunch of images.
-        If MyBar.Width > -20 Then
+        If MyBar.Width > 0 Then
             dataStream = assembly.GetManifestResourceStream("dbicScheduleUserDrawnBarShapes.End.png")
             If Not dataStream Is Nothing Then
                 'Load up the end image.
@@ -479,9 +479,9 @@ Public Class Form1
                 End If
                 'Make it transparent and draw it.
                 bImage1.MakeTransparent(Color.White)
-                ' The left edge is always Right minus the full image width, even when the clone
-                ' was cropped.
-                e.Graphics.DrawImage(bImage1, e.Rect.Right - bImage.Width, MyBar.Y + VertOffset)
+                ' The left edge is Right minus the width kept, so a cropped piece still ends at
+                ' Right.
+                e.Graphics.DrawImage(bImage1, e.Rect.Right - ImageWidth, MyBar.Y + VertOffset)
                 'Clean up.
                 bImage.Dispose()
                 bImage1.Dispose()
