@@ -270,13 +270,16 @@ Public Class Form1
                 ' The caption's X comes from the image's own pixel width, not the 48 pixels it is
                 ' drawn at. Its Y is a quarter of the way down; with the 56-pixel header this is
                 ' e.Rect.Y + 14.
-                e.Graphics.DrawString("Harbor Logistics", New Font("Calibri", 18, FontStyle.Bold), New System.Drawing.SolidBrush(System.Drawing.Color.Blue), New Point(bmp.Width + 10, CInt(e.Rect.Y + e.Rect.Height / 4)))
+                Using captionFont As New Font("Calibri", 18, FontStyle.Bold)
+                    e.Graphics.DrawString("Harbor Logistics", captionFont, Brushes.Blue, New Point(bmp.Width + 10, CInt(e.Rect.Y + e.Rect.Height / 4)))
+                End Using
 
-                ' close the Bitmap
+                ' close the Bitmap and its stream
                 bmp.Dispose()
+                resStream.Dispose()
             End If
         Else
-            e.Graphics.FillRectangle(New System.Drawing.SolidBrush(System.Drawing.Color.White), e.Rect)
+            e.Graphics.FillRectangle(Brushes.White, e.Rect)
             e.Graphics.DrawRectangle(Pens.Gray, e.Rect.X - 1, e.Rect.Y, e.Rect.Width + 1, e.Rect.Height - 1)
             ' get image from resources
             resStream = Me.GetType().Assembly.GetManifestResourceStream("dbicScheduleUserDrawnSchedule.Warning.png")
@@ -285,8 +288,9 @@ Public Class Form1
                 ' DrawImageUnscaled keeps the icon at its stored size. The note text starts at X +
                 ' 42 so it clears the icon.
                 e.Graphics.DrawImageUnscaled(img, e.Rect.X + 8, e.Rect.Y + 12)
-                ' close the Bitmap
+                ' close the Bitmap and its stream
                 img.Dispose()
+                resStream.Dispose()
             End If
             ' draw the note text 
             e.Graphics.DrawString("Please NOTE : Minimum Dock time is 2 hours!.", FONT_LARGE, Brushes.Blue, e.Rect.X + 42, e.Rect.Y + 20)
@@ -448,9 +452,10 @@ Public Class Form1
                     bmpClone.MakeTransparent(Color.White)
                     ' draw the image
                     e.Graphics.DrawImage(bmpClone, rect.X, rect.Y)
-                    ' close the bitmap
+                    ' close the bitmap and its stream
                     bmp.Dispose()
                     bmpClone.Dispose()
+                    resStream.Dispose()
                     ' set up to draw the body
                     rect.X = rect.X + barWidth
                     ' The body then starts after the cab. If the bar and image widths are equal,
@@ -476,9 +481,10 @@ Public Class Form1
                     End If
                     ' draw the image
                     e.Graphics.DrawImage(bmpClone, rect.X + rect.Width - bmp.Width, rect.Y)
-                    ' close the bitmap
+                    ' close the bitmap and its stream
                     bmp.Dispose()
                     bmpClone.Dispose()
+                    resStream.Dispose()
                     ' set up to draw the body   
                     rect.Width = rect.Width - barWidth
                 End If
@@ -489,10 +495,12 @@ Public Class Form1
                     Dim pn = New Pen(Color.FromArgb(131, 131, 131), 0.0)
                     e.Graphics.DrawLine(pn, rect.X, rect.Y + 0, rect.X + rect.Width, rect.Y + 0)
                     e.Graphics.DrawLine(pn, rect.X, rect.Y + 22, rect.X + rect.Width, rect.Y + 22)
+                    pn.Dispose()
                     pn = New Pen(Color.FromArgb(201, 201, 201), 0.0)
                     e.Graphics.DrawLine(pn, rect.X, rect.Y + 1, rect.X + rect.Width, rect.Y + 1)
                     e.Graphics.DrawLine(pn, rect.X, rect.Y + 19, rect.X + rect.Width, rect.Y + 19)
                     e.Graphics.DrawLine(pn, rect.X, rect.Y + 21, rect.X + rect.Width, rect.Y + 21)
+                    pn.Dispose()
                 End If
                 ' draw the start and end times
                 e.Graphics.DrawString(e.TimeBarItem.Start.ToShortTimeString & " - " & e.TimeBarItem.End.ToShortTimeString, FONT_SMALL, Brushes.Blue, rect.X, e.Rect.Y + 4)
@@ -524,10 +532,10 @@ Public Class Form1
                         rect.Height = CInt((e.Rect.Height / 8) * j)
                         rect.X = CInt(e.Rect.X + (i * dbiSchedule1.TimeDistance) + (j * (dbiSchedule1.TimeDistance / 4)))
                         rect.Width = CInt(dbiSchedule1.TimeDistance / 4)
-                        e.Graphics.FillRectangle(New System.Drawing.SolidBrush(Color.Gray), rect)
+                        e.Graphics.FillRectangle(Brushes.Gray, rect)
                         ' draw vertical lines at divisions
-                        e.Graphics.DrawLine(New Pen(New SolidBrush(Color.Navy)), New Point(rect.X, rect.Y), New Point(rect.X, rect.Y + rect.Height))
-                        e.Graphics.DrawLine(New Pen(New SolidBrush(Color.Navy)), New Point(rect.X + rect.Width, rect.Y), New Point(rect.X + rect.Width, rect.Y + rect.Height))
+                        e.Graphics.DrawLine(Pens.Navy, New Point(rect.X, rect.Y), New Point(rect.X, rect.Y + rect.Height))
+                        e.Graphics.DrawLine(Pens.Navy, New Point(rect.X + rect.Width, rect.Y), New Point(rect.X + rect.Width, rect.Y + rect.Height))
                     Next
                 Next
             Else
@@ -550,8 +558,9 @@ Public Class Form1
                         barPoint = New Rectangle(e.Rect.X + 300, e.Rect.Y + 4, bmp.Width, bmp.Height)
                     End If
                     e.Graphics.DrawImage(bmp, barPoint, 0, 0, bmp.Width, bmp.Height, GraphicsUnit.Pixel, attr)
-                    ' close the Bitmap
+                    ' close the Bitmap and its stream
                     bmp.Dispose()
+                    resStream.Dispose()
                 End If
                 ' draw a Black line at the bottom of the ruler
                 e.Graphics.DrawLine(Pens.Black, New Point(e.Rect.X, e.Rect.Y + e.Rect.Height), New Point(e.Rect.X + e.Rect.Width, e.Rect.Y + e.Rect.Height))
@@ -581,8 +590,9 @@ Public Class Form1
                 Dim bmp = New Bitmap(resStream)
                 ' draw the image
                 e.Graphics.DrawImage(bmp, g, d, bmp.Size.Width, bmp.Size.Height)
-                ' close the Bitmap
+                ' close the Bitmap and its stream
                 bmp.Dispose()
+                resStream.Dispose()
             End If
         End If
     End Sub
@@ -613,33 +623,33 @@ Public Class Form1
             Select Case e.Value
                 Case 7
                     e.Text = "SEVEN am"
-                    e.Font = New Font("Calibri", 11, FontStyle.Bold)
+                    e.Font = FONT_SMALL
                 Case 8
                     e.Text = "EIGHT am"
                 Case 9
                     e.Text = "NINE am"
-                    e.Font = New Font("Calibri", 11, FontStyle.Bold)
+                    e.Font = FONT_SMALL
                 Case 10
                     e.Text = "TEN am"
                 Case 11
                     e.Text = "ELEVEN am"
-                    e.Font = New Font("Calibri", 11, FontStyle.Bold)
+                    e.Font = FONT_SMALL
                 Case 12
                     e.Text = "NOON"
-                    e.Font = New Font("Calibri", 14, FontStyle.Bold)
+                    e.Font = FONT_LARGE
                 Case 13
                     e.Text = "ONE pm"
-                    e.Font = New Font("Calibri", 11, FontStyle.Bold)
+                    e.Font = FONT_SMALL
                 Case 14
                     e.Text = "TWO pm"
                 Case 15
                     e.Text = "THREE pm"
-                    e.Font = New Font("Calibri", 11, FontStyle.Bold)
+                    e.Font = FONT_SMALL
                 Case 16
                     e.Text = "FOUR pm"
                 Case 17
                     e.Text = "FIVE pm"
-                    e.Font = New Font("Calibri", 11, FontStyle.Bold)
+                    e.Font = FONT_SMALL
             End Select
         End If
     End Sub
