@@ -83,8 +83,7 @@ Public Class Form1
     Public DoNotWorkWeekendsColor As Color = Color.LightGray
 
     ''' <summary>
-    ''' SetFormState maps these modes to enabled controls. The values run from 0 to 4, so
-    ''' ChartNotSaved is 1, the number Form1_FormClosing tests directly.
+    ''' SetFormState maps these modes to enabled controls.
     ''' </summary>
     Public Enum FormState
         NoChart
@@ -230,7 +229,7 @@ Public Class Form1
     ''' files. Cancelling that dialog, or choosing Cancel, keeps the form open.
     ''' </summary>
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If StateOfForm = 1 Then ' ChartNotSaved
+        If StateOfForm = FormState.ChartNotSaved Then
             Dim dr As DialogResult = MessageBox.Show(Me, "Save current Gantt Chart?", "Unsaved Changes", MessageBoxButtons.YesNoCancel)
             Select Case dr
                 Case DialogResult.Yes

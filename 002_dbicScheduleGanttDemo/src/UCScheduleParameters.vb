@@ -108,9 +108,9 @@ Public Class UCScheduleParameters
                 _ScheduleControl.TitleText = TextBoxTitle.Text
                 _HostForm.WorkWeekends = checkBoxWorkWeekends.Checked
                 If checkBoxWorkWeekends.Checked Then
-                    DemoScheduleObject.WeekendColor = Color.LightBlue
+                    DemoScheduleObject.WeekendColor = _HostForm.WorkWeekendsColor
                 Else
-                    DemoScheduleObject.WeekendColor = Color.LightGray
+                    DemoScheduleObject.WeekendColor = _HostForm.DoNotWorkWeekendsColor
                 End If
                 ' Weekend days are set on every new chart, and the color shows whether they are
                 ' worked.
@@ -123,9 +123,9 @@ Public Class UCScheduleParameters
                 _ScheduleControl.TitleText = TextBoxTitle.Text
                 _HostForm.WorkWeekends = checkBoxWorkWeekends.Checked
                 If checkBoxWorkWeekends.Checked Then
-                    _ScheduleControl.Schedules(0).WeekendColor = Color.LightBlue
+                    _ScheduleControl.Schedules(0).WeekendColor = _HostForm.WorkWeekendsColor
                 Else
-                    _ScheduleControl.Schedules(0).WeekendColor = Color.LightGray
+                    _ScheduleControl.Schedules(0).WeekendColor = _HostForm.DoNotWorkWeekendsColor
                 End If
                 ' The chart is recalculated only when CheckedChanged fired during this control's
                 ' lifetime.
