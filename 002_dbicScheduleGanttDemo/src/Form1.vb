@@ -373,9 +373,7 @@ Public Class Form1
     ''' phase's range.
     ''' </summary>
     Private Sub DbiSchedule1_BeforeTimeBarDrop(sender As Object, e As BeforeTimeBarDropEventArgs) Handles DbicSchedule1.BeforeTimeBarDrop
-        Dim objData As System.Object
-        objData = e.drgevent.Data.GetData(DataFormats.Text)
-        Dim strDropData As String = objData.ToString
+        Dim strDropData As String = e.drgevent.Data.GetData(DataFormats.Text).ToString
 
         If strDropData = "Milestone" Then
             If e.ScheduleItem.Level = 3 Then ' Task
@@ -653,9 +651,9 @@ Public Class Form1
     Private Sub DbiSchedule1_ScheduleClick(sender As Object, e As ScheduleClickEventArgs) Handles DbicSchedule1.ScheduleClick
         If e.Button = MouseButtons.Right Then
             If e.RulerClick = False Then
-                Dim L As Dbi.WinControl.Schedule.dbiScheduleItem = Me.DbicSchedule1.ItemAt(e.X, e.Y)
-                If L IsNot Nothing Then
-                    If L.Level = 3 Then
+                Dim SI As dbiScheduleItem = Me.DbicSchedule1.ItemAt(e.X, e.Y)
+                If SI IsNot Nothing Then
+                    If SI.Level = 3 Then
 
 
                         Dim TBC As TimeBarItemCollection = DbicSchedule1.TimeBarsAt(e.X, e.Y)
@@ -875,8 +873,8 @@ Public Class Form1
     Private Sub SaveFileDialogChart_FileOk(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles SaveFileDialogChart.FileOk
         Dim Chart2Save As String = SaveFileDialogChart.FileName
         Dim Resources2Save As String
-        Dim dI As Integer = Chart2Save.Length - Path.GetExtension(Chart2Save).Length
-        Resources2Save = Chart2Save.Substring(0, dI)
+        Dim ExtensionStart As Integer = Chart2Save.Length - Path.GetExtension(Chart2Save).Length
+        Resources2Save = Chart2Save.Substring(0, ExtensionStart)
         Resources2Save &= "_Resources.GCR"
         DbicSchedule1.WriteXMLData(Chart2Save)
         GanntChartResources.CRWriteXML(Resources2Save)
@@ -991,19 +989,19 @@ Public Class Form1
         If ContinueDelete = DialogResult.Yes AndAlso ListBoxResources.SelectedItem IsNot Nothing Then
             ResourcesChanged = True
             Dim RName = ListBoxResources.SelectedItem
-            Dim MyString As String = RName.ToString()
-            MyResources.Remove(MyString)
+            Dim Resource2Delete As String = RName.ToString()
+            MyResources.Remove(Resource2Delete)
             ' Exit For right after Remove stops the loop from going on over a changed list; only
             ' the first equal name is removed.
             For Each rg In GanntChartResources.Resources
-                If rg = MyString Then
+                If rg = Resource2Delete Then
                     GanntChartResources.Resources.Remove(rg)
                     Exit For
                 End If
             Next
             ListBoxResources.Items.Remove(RName)
             SetResourceMenuItems()
-            RemoveResource(MyString)
+            RemoveResource(Resource2Delete)
             For Each SI As dbiScheduleItem In DbicSchedule1.Items
                 Dim CI As dbiScheduleItem
                 For Each CI In SI.Items
@@ -1041,8 +1039,7 @@ Public Class Form1
                 Dim newResource As String = TextBoxResourceName.Text.Trim
                 GanntChartResources.Resources.Add(newResource)
                 GanntChartResources.Resources.Sort()
-                Dim unassigned As String = "Unassigned"
-                GanntChartResources.Resources.Add(unassigned)
+                GanntChartResources.Resources.Add("Unassigned")
                 SetResourcesListBox()
                 SetResourceMenuItems()
             Else
@@ -1126,8 +1123,7 @@ Public Class Form1
                 ' A new chart with no resource list yet gets one that holds only Unassigned.
                 If GanntChartResources Is Nothing Then
                     GanntChartResources = New ChartResources
-                    Dim newResource As String = "Unassigned"
-                    GanntChartResources.Resources.Add(newResource)
+                    GanntChartResources.Resources.Add("Unassigned")
                     SetResourceMenuItems()
                     SetResourcesListBox()
                 End If
@@ -1257,7 +1253,6 @@ Public Class Form1
             Dim minDate As Date = Date.MaxValue
             Dim maxDate As Date = Date.MinValue
             Dim ps As New ResourceSummary
-            Dim TBCount As Integer = 0
             Dim TBinPhase As Boolean = False
             For Each task As dbiScheduleItem In Phase2Sum.Items
 
@@ -1276,7 +1271,6 @@ Public Class Form1
                         Dim WeekEndDays As Integer = CountWeekendDays(tb.Start, tb.End)
                         Dim ResourceDelta As Integer = TS.Days - WeekEndDays
                         ps.Add2AllResources(tb.Cargo, ResourceDelta)
-                        TBCount += 1
                         TBinPhase = True
                     End If
                 Next
@@ -1322,7 +1316,6 @@ Public Class Form1
         Next
         If TBinProject Then
             Dim ps As New ResourceSummary
-            Dim TBCount As Integer = 0
             For Each Phase As dbiScheduleItem In Project2Sum.Items
                 For Each Task As dbiScheduleItem In Phase.Items
                     For Each TB As dbiTimeBarItem In Task.TimeBars
@@ -1330,7 +1323,6 @@ Public Class Form1
                         Dim WeekEndDays As Integer = CountWeekendDays(TB.Start, TB.End)
                         Dim ResourceDelta As Integer = TS.Days - WeekEndDays
                         ps.Add2AllResources(TB.Cargo, ResourceDelta)
-                        TBCount += 1
                     Next
                 Next
             Next
@@ -1369,13 +1361,10 @@ Public Class Form1
     Private Sub HandleTimeBarInsert(ByVal Task2Process As dbiScheduleItem, ByVal TimeBar2Process As dbiTimeBarItem)
         Dim Phase2Process As dbiScheduleItem = Task2Process.Parent
         If MessageBox.Show(Me, "Update all time bars in " & Phase2Process.Text & " Phase relative to inserted Time Bar?", "Insert Time Bar Impact", MessageBoxButtons.YesNo) = DialogResult.Yes Then
-            Dim InsTimeBarSpan As TimeSpan = New TimeSpan
-            InsTimeBarSpan = TimeBar2Process.End - TimeBar2Process.Start
+            Dim InsTimeBarSpan As TimeSpan = TimeBar2Process.End - TimeBar2Process.Start
             Dim InsTimeBarStart As Date = TimeBar2Process.Start
             For Each ExistingTimeBar As dbiTimeBarItem In Task2Process.TimeBars
                 If ExistingTimeBar IsNot TimeBar2Process Then
-                    Dim ExTimeBarSpan As New TimeSpan
-                    ExTimeBarSpan = ExistingTimeBar.End - ExistingTimeBar.Start
                     If ExistingTimeBar.End >= InsTimeBarStart Then
                         ExistingTimeBar.End = ExistingTimeBar.End.Add(InsTimeBarSpan)
                         ExistingTimeBar.Start = ExistingTimeBar.Start.Add(InsTimeBarSpan)
@@ -1395,13 +1384,11 @@ Public Class Form1
         Dim phase2Sum As dbiScheduleItem = GetPhase(objBarMoved)
         ' BoolAutoAdjust stays false during the walk and is set back to true afterwards.
         BoolAutoAdjust = False
-        Dim BarMovedSpan As TimeSpan = New TimeSpan
-        BarMovedSpan = objBarMoved.Start.Subtract(DatetimeHold)
-        Dim L As Integer = DbicSchedule1.Links.LinksToCount(objBarMoved)
+        Dim BarMovedSpan As TimeSpan = objBarMoved.Start.Subtract(DatetimeHold)
+        Dim LinkCount As Integer = DbicSchedule1.Links.LinksToCount(objBarMoved)
 
-        Do While L > 0
-            Dim myTB As New dbiTimeBarItem
-            myTB = DbicSchedule1.Links.LinksTo(objBarMoved, 0)
+        Do While LinkCount > 0
+            Dim myTB As dbiTimeBarItem = DbicSchedule1.Links.LinksTo(objBarMoved, 0)
             myTB.Start = myTB.Start.Add(BarMovedSpan)
             myTB.End = myTB.End.Add(BarMovedSpan)
             SetTimeBarText(myTB)
@@ -1413,7 +1400,7 @@ Public Class Form1
 
                 phase2Sum = GetPhase(objBarMoved)
             End If
-            L = DbicSchedule1.Links.LinksToCount(objBarMoved)
+            LinkCount = DbicSchedule1.Links.LinksToCount(objBarMoved)
         Loop
         SumPhase(phase2Sum)
         BoolAutoAdjust = True
@@ -1425,11 +1412,10 @@ Public Class Form1
     Private Sub MoveOtherTimeBarsFromSizing(ByVal objBarSized As dbiTimeBarItem, ByVal EndDelta As TimeSpan)
         Dim phase2Sum As dbiScheduleItem = GetPhase(objBarSized)
         BoolAutoAdjust = False
-        Dim L As Integer = DbicSchedule1.Links.LinksToCount(objBarSized)
+        Dim LinkCount As Integer = DbicSchedule1.Links.LinksToCount(objBarSized)
 
-        Do While L > 0
-            Dim myTB As New dbiTimeBarItem
-            myTB = DbicSchedule1.Links.LinksTo(objBarSized, 0)
+        Do While LinkCount > 0
+            Dim myTB As dbiTimeBarItem = DbicSchedule1.Links.LinksTo(objBarSized, 0)
             myTB.Start = myTB.Start.Add(EndDelta)
             myTB.End = myTB.End.Add(EndDelta)
             SetTimeBarText(myTB)
@@ -1439,7 +1425,7 @@ Public Class Form1
 
                 phase2Sum = GetPhase(objBarSized)
             End If
-            L = DbicSchedule1.Links.LinksToCount(objBarSized)
+            LinkCount = DbicSchedule1.Links.LinksToCount(objBarSized)
         Loop
         SumPhase(phase2Sum)
         BoolAutoAdjust = True
@@ -1449,8 +1435,7 @@ Public Class Form1
     ''' </summary>
     Private Function GetPhase(ByVal TimeBar2Test As dbiTimeBarItem) As dbiScheduleItem
         Dim ScheduledTask As dbiScheduleItem = DbicSchedule1.NodeFromTimeBar(TimeBar2Test)
-        Dim ScheduledPhase As dbiScheduleItem = ScheduledTask.Parent
-        Return ScheduledPhase
+        Return ScheduledTask.Parent
     End Function
 
     Private Sub SetResourcesListBox()
@@ -1500,7 +1485,6 @@ Public Class Form1
         DbicSchedule1.WeekendDays.Add(DayOfWeek.Saturday)
         DbicSchedule1.WeekendDays.Add(DayOfWeek.Sunday)
 
-        Dim Chart2Save As String = CurrentChartFile
         ' The weekend colour saved with the first schedule tells whether the chart counts weekends
         ' as working days; it equals WorkWeekendsColor in that case. The chart must have at least
         ' one schedule.
@@ -1511,8 +1495,8 @@ Public Class Form1
         End If
 
         Dim Resources2Load As String
-        Dim dI As Integer = Chart2Save.Length - Path.GetExtension(Chart2Save).Length
-        Resources2Load = Chart2Save.Substring(0, dI)
+        Dim ExtensionStart As Integer = Chart2Load.Length - Path.GetExtension(Chart2Load).Length
+        Resources2Load = Chart2Load.Substring(0, ExtensionStart)
         Resources2Load &= "_Resources.GCR"
         CurrentResourcesFile = Resources2Load
         PanelGanttParameters.Visible = False
