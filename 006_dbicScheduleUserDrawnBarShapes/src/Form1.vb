@@ -182,11 +182,7 @@ Public Class Form1
     'expanded horizontally, pass it on to someone.
     Private Sub PaintNotchedBar(ByVal e As Dbi.WinControl.Schedule.UserDrawnBarEventArgs)
 
-        'Calculate the 2 points that draw the whiteline
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-
-        Dim i As New Point(CInt(e.Rect.X + e.Rect.Width / 2), e.Rect.Top)
-        Dim i2 As New Point(CInt(e.Rect.X + e.Rect.Width / 2), e.Rect.Bottom)
 
         Dim NotchWidth As Integer
         ' The notch is at most 10 pixels and shrinks to the bar width, so p(2) never passes Right;
@@ -265,22 +261,21 @@ Public Class Form1
         Dim whiteBrush As New SolidBrush(Color.White)
         Dim strText As String
         Dim sizef As SizeF
-        Dim Width As Integer
-        Dim Height As Integer
+        Dim textWidth As Integer
+        Dim textHeight As Integer
         Dim rectPaint As Rectangle
         Dim bmpText As Bitmap
         Dim gText As Graphics
 
-        ' The cast fails with InvalidCastException if the bar is not a dbiAppointmentItem; the
-        ' text is measured in the schedule's Font, not TimeBarFont.
-        strText = CType(e.TimeBarItem, Dbi.PIM.dbiAppointmentItem).Text
+        ' The text is measured in the schedule's Font, not TimeBarFont.
+        strText = e.TimeBarItem.Text
         sizef = e.Graphics.MeasureString(strText, Me.dbiSchedule1.Font)
-        Width = CInt(Int(sizef.Width))
-        Height = CInt(Int(sizef.Height))
+        textWidth = CInt(Int(sizef.Width))
+        textHeight = CInt(Int(sizef.Height))
 
         ' The larger measured side becomes the width, so wide text keeps its size; the bitmap is
         ' exactly big enough for the string.
-        rectPaint = New Rectangle(0, 0, Math.Max(Width, Height), Math.Min(Width, Height))
+        rectPaint = New Rectangle(0, 0, Math.Max(textWidth, textHeight), Math.Min(textWidth, textHeight))
         'Create a bitmap and the image on it
         bmpText = New Bitmap(rectPaint.Width, rectPaint.Height)
         gText = Graphics.FromImage(bmpText)
@@ -300,7 +295,7 @@ Public Class Form1
         '-- and centered vertically
         e.Graphics.DrawImage(bmpText, _
                 CInt(Int((e.Rect.X + 7) + (e.Rect.Width / 2) - (rectPaint.Width / 2))), _
-                Int(e.Rect.Y + 5) + CInt(Int(e.Rect.Height / 2)) - CInt(Int(rectPaint.Height / 2 + 9)))
+                e.Rect.Y + 5 + CInt(Int(e.Rect.Height / 2)) - CInt(Int(rectPaint.Height / 2 + 9)))
         'Clean up
         bmpText.Dispose()
         ' Both bitmaps and brushes are created on every paint, so all four are released here.
@@ -321,34 +316,33 @@ Public Class Form1
         Dim BeforeText As String = "User Drawn Text Before Bar"
         ' The text and cyan dots are drawn outside Rect, in the empty time area to either side of
         ' the bar.
-        Dim AftereText As String = "User Drawn Text After Bar"
-        ' Despite its name, this brush is white, so both labels are drawn in white.
-        Dim blackBrush As New SolidBrush(Color.White)
+        Dim AfterText As String = "User Drawn Text After Bar"
+        Dim whiteBrush As New SolidBrush(Color.White)
         Dim sizef As SizeF = e.Graphics.MeasureString(BeforeText, Me.dbiSchedule1.Font)
-        Dim width As Integer
-        Dim height As Integer
+        Dim x As Integer
+        Dim y As Integer
         Dim bBrush As New SolidBrush(Color.Cyan)
         ' Each 6-pixel dot is centred on the bar's middle row. The left dot spans X - 13 to X - 7,
         ' and the right dot spans Right + 7 to Right + 13. For Y = 100 and height 30, the dots
         ' start at row 112.
-        width = e.Rect.X - 13
-        height = CInt(e.Rect.Y + e.Rect.Height / 2 - 3)
-        e.Graphics.FillEllipse(bBrush, width, height, 6, 6)
-        width = e.Rect.Right + 7
-        e.Graphics.FillEllipse(bBrush, width, height, 6, 6)
+        x = e.Rect.X - 13
+        y = CInt(e.Rect.Y + e.Rect.Height / 2 - 3)
+        e.Graphics.FillEllipse(bBrush, x, y, 6, 6)
+        x = e.Rect.Right + 7
+        e.Graphics.FillEllipse(bBrush, x, y, 6, 6)
         bBrush.Dispose()
 
 
         ' The before-text is right-aligned to end at X - 16, 3 pixels left of the left dot. Both
         ' strings share this vertical position, taken from BeforeText's height, since they use the
         ' same font.
-        width = e.Rect.X - CInt(Int(sizef.Width)) - 16
-        height = CInt(e.Rect.Y + e.Rect.Height / 2 - Int(sizef.Height / 2))
-        e.Graphics.DrawString(BeforeText, Me.dbiSchedule1.Font, blackBrush, width, height)
+        x = e.Rect.X - CInt(Int(sizef.Width)) - 16
+        y = CInt(e.Rect.Y + e.Rect.Height / 2 - Int(sizef.Height / 2))
+        e.Graphics.DrawString(BeforeText, Me.dbiSchedule1.Font, whiteBrush, x, y)
 
         ' Only the after-text's left edge matters, Right + 17, which is 4 pixels past the right
         ' dot, so its width is never measured.
-        e.Graphics.DrawString(AftereText, Me.dbiSchedule1.Font, blackBrush, e.Rect.Right + 17, height)
+        e.Graphics.DrawString(AfterText, Me.dbiSchedule1.Font, whiteBrush, e.Rect.Right + 17, y)
     End Sub
 
     ' This method is similare to PaintNotchedBar() except it takes the shape (invented for this
@@ -365,9 +359,7 @@ Public Class Form1
         ' lies on top of any middle tile it overlaps.
         Dim ImageIndex As Integer
         Dim X As Integer = e.Rect.X
-        Dim Y As Integer
         Dim ImageWidth As Integer = 0
-        Dim Remainder As Integer
         Dim Usable As Integer
         Dim Numtimes As Integer = 0
         Dim VertOffset As Integer = 4
@@ -388,7 +380,6 @@ Public Class Form1
             If Not dataStream Is Nothing Then
                 'Load the image from a stream and get the image dimentions
                 bImage = New Bitmap(dataStream)
-                Y = Math.Min(e.Rect.Width, bImage.Width)
                 ' The front is cropped to the bar width so a short bar never shows more of it than
                 ' fits, and X then advances by the width actually drawn.
                 ImageWidth = Math.Min(bImage.Width, e.Rect.Width)
@@ -398,7 +389,7 @@ Public Class Form1
                 bImage1.MakeTransparent(Color.White)
                 e.Graphics.DrawImage(bImage1, X, MyBar.Y + VertOffset)
                 'Fix things for the rest of the draw.
-                X = CInt(X + bImage1.Width)
+                X = X + bImage1.Width
                 'Free up some memory
                 bImage.Dispose()
                 bImage1.Dispose()
@@ -412,7 +403,6 @@ Public Class Form1
             Dim FarRight As Integer
             bImage = New Bitmap(dataStream)
             ImageWidth = Math.Min(e.Rect.Width, bImage.Width)
-            Remainder = e.Rect.Right
             ' Usable leaves 28 pixels for the end pieces. For a 200-pixel bar with 10-pixel tiles,
             ' 172 / 10 = 17.2, which CInt rounds to 17, and the loop runs 18 times. An exact
             ' multiple adds one more pass. Bars under 28 pixels give a negative count, so the loop
@@ -426,7 +416,7 @@ Public Class Form1
             For ImageIndex = 0 To Numtimes
                 'Make sure that it is OK to draw the shape.  
                 'Check to see if there is room.
-                FarRight = CInt(X + bImage.Width - 1)
+                FarRight = X + bImage.Width - 1
                 ImageWidth = bImage.Width
                 ' A tile is drawn only if its last column stays left of Right - 9, so extra passes
                 ' do nothing. Each drawn tile is moved back 1 pixel to overlap the one before it.
@@ -438,12 +428,12 @@ Public Class Form1
                     e.Graphics.DrawImage(bImage1, X, MyBar.Y + VertOffset)
                     bImage1.Dispose()
                 End If
-                X = CInt((X + bImage.Width))
+                X = X + bImage.Width
             Next
             'This routine draws over portions of the right hand cap 
             'of this bar.  This can be annoying.
             'Code a quickfix.
-            X = CInt((e.Rect.X + 19 + (CurrentSpace * bImage.Width) - CurrentSpace))
+            X = e.Rect.X + 19 + (CurrentSpace * bImage.Width) - CurrentSpace
             ' X restarts at Rect.X + 19 plus each drawn tile's width less its 1-pixel overlap. One
             ' partial tile then fills the gap up to 7 pixels before Right, cropped from the tile's
             ' left side.
