@@ -153,7 +153,7 @@ Public Class Form1
     ''' bookings are placed on today's date. Six one-day schedules run from 07:00 to 17:00.
     ''' </summary>
     Private Sub dbiSchedule1_FirstDraw(sender As Object, e As FirstDrawEventArgs) Handles dbiSchedule1.FirstDraw
-        Dim dateStart, dateSchedStart As DateTime
+        Dim dateStart As DateTime
         ' make this a nice drawing surface
         dbiSchedule1.TextAntiAlias = True
         dbiSchedule1.SnapToGrid = True
@@ -175,7 +175,6 @@ Public Class Form1
         dbiSchedule1.ListScrollViewType = enumListScrollViewType.Block
         ' set default date/time
         dateStart = New DateTime(Date.Today.Year, Date.Today.Month, Date.Today.Day, 0, 0, 0)
-        dateSchedStart = New DateTime(Date.Today.Year, Date.Today.Month, 1, 0, 0, 0)
 
         ' One CustomArea instance is added to all twelve docks, so any change to it shows on every
         ' dock.
@@ -518,7 +517,6 @@ Public Class Form1
         Dim resStream As System.IO.Stream = Nothing
         If chkUserDrawnRuler.Checked Then
             If e.FirstDraw Then
-                i = CInt(e.Rect.Height / 8)
                 ' loop through hours
                 For i = 0 To 9
                     'loop through quarters
@@ -548,16 +546,16 @@ Public Class Form1
                     ' background blends with the title colour.
                     attr.SetColorKey(dbiSchedule1.TitleBackColor, dbiSchedule1.TitleBackColor)
                     Dim bmp = New Bitmap(resStream)
-                    Dim barPoint As Rectangle
+                    Dim truckRect As Rectangle
                     ' On a wide ruler the image sits 200 pixels from the right edge; otherwise it
                     ' is fixed at 300 pixels from the left. For example, with a width of 1000 and
                     ' a 120-pixel image, 1000 >= 420, so it is drawn at X + 800.
                     If e.Rect.Width >= (300 + bmp.Width) Then
-                        barPoint = New Rectangle(e.Rect.X + e.Rect.Width - 200, e.Rect.Y + 4, bmp.Width, bmp.Height)
+                        truckRect = New Rectangle(e.Rect.X + e.Rect.Width - 200, e.Rect.Y + 4, bmp.Width, bmp.Height)
                     Else
-                        barPoint = New Rectangle(e.Rect.X + 300, e.Rect.Y + 4, bmp.Width, bmp.Height)
+                        truckRect = New Rectangle(e.Rect.X + 300, e.Rect.Y + 4, bmp.Width, bmp.Height)
                     End If
-                    e.Graphics.DrawImage(bmp, barPoint, 0, 0, bmp.Width, bmp.Height, GraphicsUnit.Pixel, attr)
+                    e.Graphics.DrawImage(bmp, truckRect, 0, 0, bmp.Width, bmp.Height, GraphicsUnit.Pixel, attr)
                     ' close the Bitmap and its stream
                     bmp.Dispose()
                     resStream.Dispose()
@@ -575,21 +573,19 @@ Public Class Form1
         ' draw the mixed boxes image at the end of the time bar
         Dim resStream As System.IO.Stream = Nothing
         If chkUserDrawnTimeAfter.Checked Then
-            Dim d, g As Integer
-            d = 0
-            g = 0
+            Dim imageY, imageX As Integer
             ' The image is vertically centred on the assumption that it is 22 pixels tall. CInt
             ' rounds to even, so a 25-pixel bar gives (25-22)/2 = 1.5, which becomes Y + 2.
-            d = CInt(e.Rect.Y + (e.Rect.Height - 22) / 2)
+            imageY = CInt(e.Rect.Y + (e.Rect.Height - 22) / 2)
             ' The image starts 20 pixels before the bar's right edge and is drawn at its own size.
             ' An image wider than 20 pixels therefore extends past the end of the bar.
-            g = e.Rect.X + e.Rect.Width - 20
+            imageX = e.Rect.X + e.Rect.Width - 20
             ' get image from program resources
             resStream = Me.GetType().Assembly.GetManifestResourceStream("dbicScheduleUserDrawnSchedule.MixedBoxes.png")
             If Not resStream Is Nothing Then
                 Dim bmp = New Bitmap(resStream)
                 ' draw the image
-                e.Graphics.DrawImage(bmp, g, d, bmp.Size.Width, bmp.Size.Height)
+                e.Graphics.DrawImage(bmp, imageX, imageY, bmp.Size.Width, bmp.Size.Height)
                 ' close the Bitmap and its stream
                 bmp.Dispose()
                 resStream.Dispose()
