@@ -2,7 +2,7 @@ Imports Dbi.WinControl
 Imports Dbi.WinControl.Schedule
 
 ''' <summary>
-''' Fills a schedule control with twenty rows and one two-day bar, then ties option controls to how
+''' Fills a schedule control with twenty rows and a two-day schedule, then ties option controls to how
 ''' its list, timeline and vertical scrollbars are drawn and how much room is reserved inside them.
 ''' The control reports each reserved area through ScheduleScrollBarsOffsetArea, and the handler
 ''' lays hScrollBar1 or vScrollBar1 over it, turning control coordinates into form coordinates by
@@ -14,7 +14,7 @@ Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim oItem As dbiNodeItem
         Dim oSchedule As dbiScheduleObject
-        Dim datTemp As Date = New Date(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day, 0, 0, 0)
+        Dim datToday As Date = New Date(DateTime.Today.Year, DateTime.Today.Month, DateTime.Today.Day, 0, 0, 0)
 
         ' 48 is what hScrollBar1's designer position 2 maps to in hScrollBar1_Scroll, just as the
         ' designer's ItemHeightOffset of 30 matches vScrollBar1 position 2; changing one side
@@ -33,8 +33,8 @@ Public Class Form1
             dbiSchedule1.Items.Add(oItem)
         Next
 
-        ' The bar runs from midnight today to midnight two days later.
-        oSchedule = New dbiScheduleObject(datTemp, datTemp.AddDays(2))
+        ' The schedule runs from midnight today to midnight two days later.
+        oSchedule = New dbiScheduleObject(datToday, datToday.AddDays(2))
         oSchedule.AlternateColor = True
         oSchedule.AltColorOdd = Color.Silver
         dbiSchedule1.Schedules.Add(oSchedule)

@@ -2,7 +2,7 @@ Imports Dbi.WinControl.Schedule
 
 Public Class MeetingRoomNoteDialog
     Public Property note2Edit As dbiScheduleNote
-    Private _callingdbiScheduleObject As dbiSchedule
+    Private _callingScheduleControl As dbiSchedule
 
     ''' <summary>
     ''' Holds the ImageIndex of the icon radio button last changed, and is written back to the note
@@ -39,7 +39,7 @@ Public Class MeetingRoomNoteDialog
         ' This call is required by the designer.
         InitializeComponent()
 
-        _callingdbiScheduleObject = dbiScheduleControl
+        _callingScheduleControl = dbiScheduleControl
 
         note2Edit = meetingRoomNote
         LabelDateTimeofNote.Text = note2Edit.NoteTime.ToLongDateString & "  " & note2Edit.NoteTime.ToShortTimeString

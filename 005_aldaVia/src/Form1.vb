@@ -4,10 +4,10 @@ Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim scheduleItem As dbiScheduleItem
         Dim scheduleObject As dbiScheduleObject
-        ' defEnd is today at midnight and currentdate is the first of this month at midnight, so
-        ' bar 2 always starts on the 1st and runs 25 days.
-        Dim defEnd As New Date(Date.Today.Year, Date.Today.Month, Date.Today.Day, 0, 0, 0)
-        Dim currentdate As Date = New Date(Date.Today.Year, Date.Today.Month, 1, 0, 0, 0)
+        ' todayStart is today at midnight and monthStart is the first of this month at midnight,
+        ' so schedule 2 always starts on the 1st and runs 25 days.
+        Dim todayStart As New Date(Date.Today.Year, Date.Today.Month, Date.Today.Day, 0, 0, 0)
+        Dim monthStart As Date = New Date(Date.Today.Year, Date.Today.Month, 1, 0, 0, 0)
 
         ' Of the three schedules added below, only the first sets no TimeDistance of its own.
         DbiSchedule1.TimeDistance = 30
@@ -19,22 +19,22 @@ Public Class Form1
         Next ix
 
         'Add a schedule
-        scheduleObject = New dbiScheduleObject(defEnd, defEnd.AddDays(1))
+        scheduleObject = New dbiScheduleObject(todayStart, todayStart.AddDays(1))
         scheduleObject.SelectedBackColor = Color.Blue
         scheduleObject.OverlapColor = Color.MediumVioletRed
         scheduleObject.OverlapWidth = 3
         scheduleObject.DisplayOverlap = True
         DbiSchedule1.Schedules.Add(scheduleObject)
 
-        scheduleObject = New dbiScheduleObject(currentdate, currentdate.AddDays(25))
+        scheduleObject = New dbiScheduleObject(monthStart, monthStart.AddDays(25))
         scheduleObject.SelectedBackColor = Color.Blue
-        ' The 48 set next is read in this hours unit; bar 3's 60 has no TimeType set.
+        ' The 48 set next is read in this hours unit; schedule 3's 60 has no TimeType set.
         scheduleObject.TimeType = enumTimeType.Hours
         scheduleObject.TimeDistance = 48
         scheduleObject.BackColor = Color.LightBlue
         DbiSchedule1.Schedules.Add(scheduleObject)
 
-        scheduleObject = New dbiScheduleObject(defEnd.AddDays(5), defEnd.AddDays(6))
+        scheduleObject = New dbiScheduleObject(todayStart.AddDays(5), todayStart.AddDays(6))
         scheduleObject.SelectedBackColor = Color.Blue
         scheduleObject.TimeDistance = 60
         DbiSchedule1.Schedules.Add(scheduleObject)
@@ -56,7 +56,7 @@ Public Class Form1
 
     Private Sub checkBox1_CheckedChanged(sender As Object, e As EventArgs) Handles checkBox1.CheckedChanged
         ' Index 0, 1 and 2 follow the order in which Form1_Load adds the schedules, so reordering
-        ' those adds changes which box controls which bar.
+        ' those adds changes which box controls which schedule.
         DbiSchedule1.Schedules(0).Visible = checkBox1.Checked
     End Sub
 
